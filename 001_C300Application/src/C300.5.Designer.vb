@@ -1,0 +1,64 @@
+Partial Class C300
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents value As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents NewProgressBar As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents StatusBarPanel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StatusBarPanel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents BWSendMode As System.ComponentModel.BackgroundWorker
+    Friend WithEvents StatusBarPanel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents butPrintCal As System.Windows.Forms.Button
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents ButSendCommand As System.Windows.Forms.Button
+    Friend WithEvents GroupBox26 As System.Windows.Forms.GroupBox
+    Friend WithEvents flowchda As System.Windows.Forms.TextBox
+    Friend WithEvents flowchca As System.Windows.Forms.TextBox
+    Friend WithEvents flowchds As System.Windows.Forms.TextBox
+    Friend WithEvents flowchcs As System.Windows.Forms.TextBox
+    Friend WithEvents Label170 As System.Windows.Forms.Label
+    Friend WithEvents Label171 As System.Windows.Forms.Label
+    Friend WithEvents Label156 As System.Windows.Forms.Label
+    Friend WithEvents Label157 As System.Windows.Forms.Label
+    Friend WithEvents flowchba As System.Windows.Forms.TextBox
+    Friend WithEvents flowchaa As System.Windows.Forms.TextBox
+    Friend WithEvents flowchbs As System.Windows.Forms.TextBox
+    Friend WithEvents flowchas As System.Windows.Forms.TextBox
+    Friend WithEvents Label158 As System.Windows.Forms.Label
+    Friend WithEvents Label159 As System.Windows.Forms.Label
+    Friend WithEvents flowdatalogtype As System.Windows.Forms.ComboBox
+    Friend WithEvents Label155 As System.Windows.Forms.Label
+    Friend WithEvents fileNameLabel As System.Windows.Forms.Label
+    Friend WithEvents fName As System.Windows.Forms.Label
+    Friend WithEvents GroupBox12 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents flowFileNameLabel As System.Windows.Forms.Label
+    Friend WithEvents flowVersion As System.Windows.Forms.Label
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents flowSerialNumber As System.Windows.Forms.TextBox
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents flowPartNumber As System.Windows.Forms.TextBox
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents FontDialog1 As System.Windows.Forms.FontDialog
+    Friend WithEvents ButCh3FlowReset As System.Windows.Forms.Button
+    Friend WithEvents ButCh2FlowReset As System.Windows.Forms.Button
+    Friend WithEvents ButCh1FlowReset As System.Windows.Forms.Button
+    Friend WithEvents ButCh4FlowReset As System.Windows.Forms.Button
+    Friend WithEvents ChASensorGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents aSerialNumber As System.Windows.Forms.TextBox
+    Friend WithEvents aPartNumber As System.Windows.Forms.TextBox
+    Friend WithEvents aSensorType As System.Windows.Forms.TextBox
+    Friend WithEvents Label84 As System.Windows.Forms.Label
+    Friend WithEvents Label83 As System.Windows.Forms.Label
+    Friend WithEvents Label90 As System.Windows.Forms.Label
+    Friend WithEvents ChBSensorGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents bSerialNumber As System.Windows.Forms.TextBox
+    Friend WithEvents bPartNumber As System.Windows.Forms.TextBox
+    Friend WithEvents bSensorType As System.Windows.Forms.TextBox
+    Friend WithEvents Label91 As System.Windows.Forms.Label
+    Friend WithEvents Label93 As System.Windows.Forms.Label
+    Friend WithEvents Label94 As System.Windows.Forms.Label
+    Friend WithEvents PrintDocument2 As System.Drawing.Printing.PrintDocument
+
+End Class
