@@ -59,6 +59,27 @@ Public Module TestUi
         PumpUntil(Function() False, ms)
     End Sub
 
+    ''' <summary>The newest open form of that type, or Nothing.</summary>
+    Public Function Find(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().LastOrDefault()
+    End Function
+
+    ''' <summary>Disposes every open form, without the prompts of their closing events.</summary>
+    Public Sub CloseAll()
+        answers.Clear()
+        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
+        Next
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Pumps until the window's worker is done and no get/send-all chain is pending.</summary>
+    Public Function WaitIdle(form As Form, Optional timeoutMs As Integer = 60000) As Boolean
+        Dim bw = CType(Field(form, "_BWSendMode"), ComponentModel.BackgroundWorker)
+        Pump(100)
+        Return PumpUntil(Function() Not bw.IsBusy AndAlso Not CBool(Field(form, "getOrsendALL")) AndAlso Not CBool(Field(form, "bLoadingAndSending")), timeoutMs)
+    End Function
+
     ''' <summary>Reads a field of any access level.</summary>
     Public Function Field(target As Object, name As String) As Object
         Dim t = target.GetType()
@@ -72,7 +93,11 @@ Public Module TestUi
 
     ''' <summary>Calls a method of any access level.</summary>
     Public Function CallMethod(target As Object, name As String, ParamArray args() As Object) As Object
-        Return target.GetType().GetMethod(name, Flags).Invoke(target, args)
+        Dim t = target.GetType()
+        Do While t.GetMethod(name, Flags Or BindingFlags.DeclaredOnly) Is Nothing
+            t = t.BaseType
+        Loop
+        Return t.GetMethod(name, Flags Or BindingFlags.DeclaredOnly).Invoke(target, args)
     End Function
 
     ''' <summary>

@@ -373,7 +373,7 @@ Partial Public Class C300
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendButton.Click
         ' send button 
 
         If (MyDeviceDetected = False) Then
@@ -917,7 +917,7 @@ Partial Public Class C300
         End Try
 
     End Sub
-    Private Sub datalogbutton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub datalogbutton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles datalogbutton.Click
         ' turn on, turn off datalogging
         If (MyDeviceDetected = False) Then
             Exit Sub
@@ -981,7 +981,7 @@ Partial Public Class C300
         Exit Sub ' datalog button
 
     End Sub
-    Private Sub savecomments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub savecomments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles savecomments.Click
         ' saving comments for datalog
 
         If (fileName = "") Then    ' datalog vars are global

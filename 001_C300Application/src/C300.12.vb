@@ -5,7 +5,7 @@ Partial Public Class C300
 
 #End Region
 
-    Private Sub cbSaveComments_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbSaveComments_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSaveComments.Click
         Dim xls As New SaveFileDialog
 
         xls.Filter = "CSV (Comma delimited files) (*.csv)|*.csv"
@@ -31,7 +31,7 @@ Partial Public Class C300
         End If
 
     End Sub
-    Private Sub interval_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub interval_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles interval.TextChanged
         Dim iSetPointValue As Integer
 
         ' An empty box is left alone so the user can clear it and type a new value.
@@ -245,7 +245,7 @@ Partial Public Class C300
         sLastString = ""
     End Sub
 
-    Private Sub datalogtimer_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs)
+    Private Sub datalogtimer_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs) Handles datalogtimer.Elapsed
 
 
         ' A tick that arrives while a request is still running is simply dropped.

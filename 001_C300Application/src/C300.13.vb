@@ -17,7 +17,7 @@ Partial Public Class C300
     ''' detected and the selected tab is 3 or 7. Any other tab leaves the timer disabled and sends
     ''' nothing.
     ''' </summary>
-    Private Sub SystemTimer_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs)
+    Private Sub SystemTimer_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs) Handles SystemTimer.Elapsed
         If MyDeviceDetected = False Then
             Exit Sub
         End If

@@ -608,7 +608,7 @@ Partial Public Class C300
     ''' BackgroundWorker.RunWorkerAsync throws if the worker is still busy, and the
     ''' bLoadingAndSending check keeps a second click from reaching it.
     ''' </summary>
-    Private Sub dispsend_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub dispsend_Click(sender As System.Object, e As System.EventArgs) Handles dispsend.Click
         If Not MyDeviceDetected OrElse bLoadingAndSending Then Exit Sub
         bLoadingAndSending = True
         Me.dispsend.BackColor = Color.FromArgb(192, 255, 192)
@@ -627,7 +627,7 @@ Partial Public Class C300
         StatusBarPanel1.Text = "Send Display Setup"
     End Sub
 
-    Private Sub dispget_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub dispget_Click(sender As System.Object, e As System.EventArgs) Handles dispget.Click
         If Not MyDeviceDetected OrElse bLoadingAndSending Then Exit Sub
         dispget.BackColor = Color.FromArgb(192, 255, 192)
         bLoadingAndSending = True

@@ -562,7 +562,7 @@ Partial Public Class C300
     ''' <summary>
     ''' Acts only for the DO models 2, 8, 12, 14 and 15; for other models a click does nothing.
     ''' </summary>
-    Private Sub dosend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dosend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dosend.Click
 
         'make sure a device is connected.
         If Not MyDeviceDetected Then Exit Sub
@@ -595,7 +595,7 @@ Partial Public Class C300
 
     End Sub
 
-    Private Sub doget_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub doget_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles doget.Click
 
         'make sure a device is connected.
         If Not MyDeviceDetected Then Exit Sub

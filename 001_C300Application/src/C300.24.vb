@@ -18,7 +18,7 @@ Partial Public Class C300
     'When ever the range mode is changed the ranges should be changed so only the range for the new sensor type
     'is displayed.
     Private Sub amode_SelectedIndexChanged(ByVal sender As Object, _
-           ByVal e As System.EventArgs)
+           ByVal e As System.EventArgs) Handles amode.SelectedIndexChanged
         ' Rebuilds output a's range list and its range-byte table from the selected mode, then
         ' selects the first range.
         Dim j As Integer
@@ -152,7 +152,7 @@ Partial Public Class C300
     End Sub
 
     Private Sub bmode_SelectedIndexChanged(ByVal sender As Object, _
-           ByVal e As System.EventArgs)
+           ByVal e As System.EventArgs) Handles bmode.SelectedIndexChanged
         ' Same as output a, for output b. Output b also accepts a third channel choice that needs
         ' no sensor type.
         Dim j As Integer
@@ -235,7 +235,7 @@ Partial Public Class C300
                     For j = 0 To bRangeConverttable_a.Length - 1
                         bRangeConverttable_b(j) = 0
                     Next
-                Case 29, 30, 31
+                Case 29, 30, 31, 32
                     brange.Items.AddRange(New Object() {"Auto"})
                     For j = 0 To bRangeConverttable_a.Length - 1
                         bRangeConverttable_b(j) = 0
@@ -281,7 +281,7 @@ Partial Public Class C300
     End Sub
 
     Private Sub cmode_SelectedIndexChanged(ByVal sender As Object, _
-           ByVal e As System.EventArgs)
+           ByVal e As System.EventArgs) Handles cmode.SelectedIndexChanged
         ' Same as output a, for output c. Any channel choice other than 0 is read as channel B.
         Dim j As Integer
         If cchannel.SelectedIndex = -1 Then
@@ -347,7 +347,7 @@ Partial Public Class C300
                         bRangeConverttable_c(j) = bTDSRangeConvertTable(j)
                     Next
                 ' Blank single item, with all range bytes 0 for modes that have no range.
-                Case 6, 7, 8, 9, 10, 12, 13, 14, 24, 25, 26, 33, 34, 35, 44, 45, 56, 66, 75
+                Case 6, 7, 8, 9, 10, 12, 13, 14, 24, 25, 26, 33, 34, 35, 37, 44, 45, 56, 66, 75
                     crange.Items.AddRange(New Object() {""})
                     For j = 0 To bRangeConverttable_a.Length - 1
                         bRangeConverttable_c(j) = 0

@@ -14,7 +14,7 @@ Partial Public Class C300
     ''' matching range conversion table into bRangeConverttable_d.
     ''' </summary>
     Private Sub dmode_SelectedIndexChanged(ByVal sender As System.Object, _
-ByVal e As System.EventArgs)
+ByVal e As System.EventArgs) Handles dmode.SelectedIndexChanged
         Dim i As Integer
 
         ' With no channel selected, the range list and the table are left as they were.
@@ -90,7 +90,7 @@ ByVal e As System.EventArgs)
                 For i = 0 To bRangeConverttable_a.Length - 1
                     bRangeConverttable_d(i) = 0
                 Next i
-            Case 29 To 31   'sensor modes
+            Case 29 To 32   'sensor modes
                 drange.Items.AddRange(New Object() {"Auto"})
                 For i = 0 To bRangeConverttable_a.Length - 1
                     bRangeConverttable_d(i) = 0

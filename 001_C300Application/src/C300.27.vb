@@ -1074,7 +1074,7 @@ Partial Public Class C300
     ''' tabs 6 and 7 in place of tabs 0 and 3, and other models use the reverse. A selection of a
     ''' tab that belongs to the other model family is redirected to its counterpart.
     ''' </summary>
-    Private Sub TabC300_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TabC300_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabC300.SelectedIndexChanged
         If constants.iMeterModelNumber = 5 OrElse constants.iMeterModelNumber = 4 Then
             ' Setting SelectedIndex to a new value raises SelectedIndexChanged again before this
             ' call continues. The nested call sees 7 or 6, which it never remaps, so the recursion

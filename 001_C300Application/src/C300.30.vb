@@ -321,7 +321,7 @@ Partial Public Class C300
     ''' Same rule as a1type for the second channel: index 0 disables both fields, 1 and 2 enable
     ''' a2mid, 3 enables a2decade.
     ''' </summary>
-    Private Sub a2type_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub a2type_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles a2type.SelectedIndexChanged
         If (a2type.SelectedIndex = 0 OrElse a2type.SelectedIndex = 3) Then
             a2mid.Enabled = False
         Else
@@ -370,7 +370,7 @@ Partial Public Class C300
     ''' Only index 0 disables a1fixedvalue; any other value, including no selection (-1), enables
     ''' it.
     ''' </summary>
-    Private Sub a1hold_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub a1hold_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles a1hold.SelectedIndexChanged
         If a1hold.SelectedIndex = 0 Then
             a1fixedvalue.Enabled = False
         Else
@@ -381,7 +381,7 @@ Partial Public Class C300
     ''' <summary>
     ''' Same rule as a1hold: only index 0 disables a2fixedvalue.
     ''' </summary>
-    Private Sub a2hold_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub a2hold_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles a2hold.SelectedIndexChanged
         If a2hold.SelectedIndex = 0 Then
             a2fixedvalue.Enabled = False
         Else

@@ -718,7 +718,7 @@ Partial Public Class C300
     End Sub
 
 
-    Private Sub C300_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub C300_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' This runs outside the Try, so an exception here is not routed to HandleException.
         If LockStatus = 1 Then
@@ -825,6 +825,7 @@ Partial Public Class C300
             '  Create the Hid object.
 
             MyHID = New Hid
+            MyDeviceManagement = New DeviceManagement
 
             '  Find the HID.
 

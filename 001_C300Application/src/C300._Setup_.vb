@@ -102,7 +102,7 @@ Partial Public Class C300
             IntegerToHex = Chr(IntIn + 48)
         End If
     End Function
-    Private Sub mget_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mget_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mget.Click
         '==================================================================================================
         If Not MyDeviceDetected Then Exit Sub
         ' The flag blocks a second start while the worker runs, since RunWorkerAsync throws
@@ -124,7 +124,7 @@ Partial Public Class C300
         StatusBarPanel1.Text = "Get Measurement Setup"
         '=====================================================================
     End Sub
-    Private Sub msend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub msend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles msend.Click
         '==================================================================================================
         If Not MyDeviceDetected Then Exit Sub
         If bLoadingAndSending Then Exit Sub
@@ -450,14 +450,14 @@ Partial Public Class C300
     ''' Only list index 5 enables the atemp box; every other source disables it. btempsource follows
     ''' the same rule.
     ''' </summary>
-    Private Sub atempsource_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub atempsource_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles atempsource.SelectedIndexChanged
         If atempsource.SelectedIndex = 5 Then
             atemp.Enabled = True
         Else
             atemp.Enabled = False
         End If
     End Sub
-    Private Sub btempsource_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btempsource_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btempsource.SelectedIndexChanged
         If btempsource.SelectedIndex = 5 Then
             btemp.Enabled = True
         Else
@@ -470,28 +470,28 @@ Partial Public Class C300
     ''' enabled. This runs on selection change only, so enabling or disabling acomp later does not
     ''' update alinear by itself. The b, c and d handlers follow the same rule.
     ''' </summary>
-    Private Sub acomp_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub acomp_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles acomp.SelectedIndexChanged
         If (acomp.SelectedIndex = 4 Or acomp.SelectedIndex = 11) AndAlso acomp.Enabled = True Then
             alinear.Enabled = True
         Else
             alinear.Enabled = False
         End If
     End Sub
-    Private Sub bcomp_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub bcomp_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bcomp.SelectedIndexChanged
         If (bcomp.SelectedIndex = 4 Or bcomp.SelectedIndex = 11) AndAlso bcomp.Enabled = True Then
             blinear.Enabled = True
         Else
             blinear.Enabled = False
         End If
     End Sub
-    Private Sub ccomp_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ccomp_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ccomp.SelectedIndexChanged
         If (ccomp.SelectedIndex = 4 Or ccomp.SelectedIndex = 11) AndAlso ccomp.Enabled = True Then
             clinear.Enabled = True
         Else
             clinear.Enabled = False
         End If
     End Sub
-    Private Sub dcomp_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dcomp_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dcomp.SelectedIndexChanged
         If (dcomp.SelectedIndex = 4 Or dcomp.SelectedIndex = 11) AndAlso dcomp.Enabled = True Then
             dlinear.Enabled = True
         Else

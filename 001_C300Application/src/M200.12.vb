@@ -236,7 +236,7 @@ Partial Public Class M200
 
     End Sub
 
-    Private Sub relaysend_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub relaysend_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles relaysend.Click
 
         '   No point if no device detected
         If MyDeviceDetected = False Then Exit Sub
@@ -264,7 +264,7 @@ Partial Public Class M200
 
     End Sub
 
-    Private Sub relayget_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub relayget_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles relayget.Click
         If MyDeviceDetected = False Then Exit Sub
         If bLoadingAndSending = True Then Exit Sub
         relayget.BackColor = Color.FromArgb(192, 255, 192)
@@ -551,7 +551,7 @@ Partial Public Class M200
 
     End Sub
 
-    Private Sub dispsend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dispsend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dispsend.Click
         If MyDeviceDetected = False Then Exit Sub
         If bLoadingAndSending = True Then Exit Sub
         bLoadingAndSending = True
@@ -568,7 +568,7 @@ Partial Public Class M200
         StatusBarPanel1.Text = "Send Display Setup"
     End Sub
 
-    Private Sub dispget_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dispget_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dispget.Click
         If MyDeviceDetected = False Then Exit Sub
         If bLoadingAndSending = True Then Exit Sub
         dispget.BackColor = Color.FromArgb(192, 255, 192)

@@ -483,7 +483,7 @@ Partial Public Class M200
     ''' runs. BWID 22 selects the hold send routine. CheckHoldSetupData reads the controls here on
     ''' the UI thread before the worker uses the fields.
     ''' </summary>
-    Private Sub holdsend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub holdsend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles holdsend.Click
         If Not MyDeviceDetected OrElse bLoadingAndSending Then Exit Sub
         bLoadingAndSending = True
         holdsend.BackColor = Color.FromArgb(192, 255, 192)
@@ -500,7 +500,7 @@ Partial Public Class M200
     ''' BWID 23 selects the hold read routine. The Maximum stays 4 even when only three reads happen
     ''' on a single-channel device.
     ''' </summary>
-    Private Sub holdget_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub holdget_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles holdget.Click
         If Not MyDeviceDetected OrElse bLoadingAndSending Then Exit Sub
         holdget.BackColor = Color.FromArgb(192, 255, 192)
         bLoadingAndSending = True
@@ -717,7 +717,7 @@ Partial Public Class M200
     ''' Nothing happens, and bLoadingAndSending stays clear, unless at least one channel has sensor
     ''' type index 3. BWID 8 selects the DO send routine.
     ''' </summary>
-    Private Sub dosend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dosend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dosend.Click
         If Not MyDeviceDetected OrElse bLoadingAndSending Then Exit Sub
         If chasensortype.SelectedIndex = 3 OrElse chbsensortype.SelectedIndex = 3 Then
             bLoadingAndSending = True
@@ -741,7 +741,7 @@ Partial Public Class M200
     ''' BWID 9 selects the DO read routine. The same sensor-type check and step count apply as for
     ''' sending.
     ''' </summary>
-    Private Sub doget_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub doget_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles doget.Click
         If Not MyDeviceDetected OrElse bLoadingAndSending Then Exit Sub
         If chasensortype.SelectedIndex = 3 OrElse chbsensortype.SelectedIndex = 3 Then
             doget.BackColor = Color.FromArgb(192, 255, 192)

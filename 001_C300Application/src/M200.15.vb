@@ -352,7 +352,7 @@ Partial Public Class M200
         Return iTempReturn
     End Function
 
-    Private Sub SPSend_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SPSend_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SPSend.Click
         ' bLoadingAndSending is set before RunWorkerAsync, so a second click cannot start the
         ' worker while it is busy.
         If Not MyDeviceDetected Or bLoadingAndSending = True Then
@@ -380,7 +380,7 @@ Partial Public Class M200
         StatusBarPanel1.Text = "Send Setpoint Setup"
     End Sub
 
-    Private Sub SPGet_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SPGet_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SPGet.Click
         If Not MyDeviceDetected Or bLoadingAndSending = True Then
             Exit Sub
         End If
@@ -401,7 +401,7 @@ Partial Public Class M200
         StatusBarPanel1.Text = "Get Setpoint Setup"
     End Sub
 
-    Private Sub phsend_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub phsend_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles phsend.Click
         If Not MyDeviceDetected Or bLoadingAndSending = True Then
             Exit Sub
         End If
@@ -427,7 +427,7 @@ Partial Public Class M200
         StatusBarPanel1.Text = "Send pH Setup"
     End Sub
 
-    Private Sub phget_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub phget_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles phget.Click
         If Not MyDeviceDetected Or bLoadingAndSending = True Then
             Exit Sub
         End If
@@ -512,7 +512,7 @@ Partial Public Class M200
         End If
     End Sub
 
-    Private Sub TabC300_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TabC300_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabC300.Click
         If BWSendMode.IsBusy Then
             Exit Sub
         End If
@@ -531,7 +531,7 @@ Partial Public Class M200
     ''' Sensor type 0 enables the pH fields and type 3 enables the oxygen fields. Types 1, 2, 4 and
     ''' 5 disable both groups. An index of -1 leaves every Enabled state as it was.
     ''' </summary>
-    Private Sub chasensortype_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chasensortype_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chasensortype.SelectedIndexChanged
         Select Case chasensortype.SelectedIndex
             Case 0
                 chaip.Enabled = True
@@ -614,7 +614,7 @@ Partial Public Class M200
         messages.Text = ""
     End Sub
 
-    Private Sub chbsensortype_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chbsensortype_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chbsensortype.SelectedIndexChanged
         Select Case chbsensortype.SelectedIndex
             Case 0
                 chbip.Enabled = True
@@ -693,7 +693,7 @@ Partial Public Class M200
         messages.Text = ""
     End Sub
 
-    Private Sub achannel_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub achannel_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles achannel.SelectedIndexChanged
         If achannel.SelectedIndex = -1 Then
             Exit Sub
         End If
@@ -712,7 +712,7 @@ Partial Public Class M200
         End If
     End Sub
 
-    Private Sub bchannel_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub bchannel_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bchannel.SelectedIndexChanged
         If bchannel.SelectedIndex = -1 Then
             Exit Sub
         End If
@@ -731,7 +731,7 @@ Partial Public Class M200
         End If
     End Sub
 
-    Private Sub cchannel_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cchannel_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cchannel.SelectedIndexChanged
         If cchannel.SelectedIndex = -1 Then
             Exit Sub
         End If

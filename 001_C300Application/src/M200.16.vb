@@ -8,7 +8,7 @@ Partial Public Class M200
 	''' takes the channel A sensor, index 1 the channel B sensor, and any other index also takes the
 	''' channel B sensor.
 	''' </summary>
-	Private Sub dchannel_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub dchannel_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dchannel.SelectedIndexChanged
 		'****************************************************************************************
 		'Decription: function called when selection of D channel dropdown box is changed
 		'
@@ -368,7 +368,7 @@ Partial Public Class M200
 	''' Rebuilds the channel A range list for the mode just chosen. The choice depends on the
 	''' firmware mode code stored in iModes(0), not on the dropdown index.
 	''' </summary>
-	Private Sub amode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub amode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles amode.SelectedIndexChanged
 		'****************************************************************************************
 		'Decription: function called when selection of A mode dropdown box is changed
 		'
@@ -428,7 +428,7 @@ Partial Public Class M200
                 Next i
             ' These modes have no range choice. A single blank entry is still added so that
             ' selecting index 0 below has an item to select.
-            Case 6, 7, 8, 9, 10, 12, 13, 14, 24, 25, 26, 33, 35, 44, 45
+            Case 6, 7, 8, 9, 10, 12, 13, 14, 24, 25, 26, 33, 35, 37, 44, 45
                 arange.Items.AddRange(New Object() {""})
                 For i = 0 To (bRangeConverttable_a.Length - 1)
                     bRangeConverttable_a(i) = 0

@@ -11,7 +11,7 @@ Partial Public Class M200
     Private bPCO2IToMeterMode_Valrafen() As Byte
 
 
-    Private Sub bmode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub bmode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bmode.SelectedIndexChanged
 
 
         Dim i As Integer
@@ -55,7 +55,7 @@ Partial Public Class M200
                 For i = 0 To bRangeConverttable_a.Length - 1
                     bRangeConverttable_b(i) = bTDSRangeConvertTable(i)
                 Next
-            Case 6, 7, 8, 9, 10, 12, 13, 14, 24, 25, 26, 33, 35, 44, 45 ' salinity, ntu, tworadii, tss, flash, ammonia rage, ammonia ph volt, nitrate, hypochlorous acid, chlorine, phosphorus 1, manganese, silica,humidity
+            Case 6, 7, 8, 9, 10, 12, 13, 14, 24, 25, 26, 33, 35, 37, 44, 45 ' salinity, ntu, tworadii, tss, flash, ammonia rage, ammonia ph volt, nitrate, hypochlorous acid, chlorine, phosphorus 1, manganese, silica,humidity
                 ' Modes with a single fixed range get one placeholder item and an all-zero table.
                 ' The meter code for these comes from a constant in ConvertRangeForMeter, not from
                 ' a table.
@@ -63,7 +63,7 @@ Partial Public Class M200
                 For i = 0 To bRangeConverttable_a.Length - 1
                     bRangeConverttable_b(i) = 0
                 Next
-            Case 29, 30, 31 '%gas
+            Case 29, 30, 31, 32 '%gas
                 Me.brange.Items.AddRange(New Object() {"Auto"})
                 For i = 0 To bRangeConverttable_a.Length - 1
                     bRangeConverttable_b(i) = 0
@@ -118,7 +118,7 @@ Partial Public Class M200
         Me.brange.SelectedIndex = 0
     End Sub
 
-    Private Sub cmode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmode.SelectedIndexChanged
         Dim i As Integer
         ' Unlike channels b and d, this channel has only two choices. Index 0 uses sensor A and
         ' any other index uses sensor B, so there is no %gas fallback here.
@@ -158,7 +158,7 @@ Partial Public Class M200
                     bRangeConverttable_c(i) = bTDSRangeConvertTable(i)
                 Next
 
-            Case 6, 7, 8, 9, 10, 12, 13, 14, 24, 25, 26, 33, 35, 44, 45 ' salinity, ntu, tworadii, tss, flash, ammonia rage, ammonia ph volt, nitrate, hypochlorous acid, chlorine, phosphorus 1, manganese, silica,humidity
+            Case 6, 7, 8, 9, 10, 12, 13, 14, 24, 25, 26, 33, 35, 37, 44, 45 ' salinity, ntu, tworadii, tss, flash, ammonia rage, ammonia ph volt, nitrate, hypochlorous acid, chlorine, phosphorus 1, manganese, silica,humidity
                 Me.crange.Items.AddRange(New Object() {""})
                 For i = 0 To bRangeConverttable_a.Length - 1
                     bRangeConverttable_c(i) = 0
@@ -219,7 +219,7 @@ Partial Public Class M200
         Me.crange.SelectedIndex = 0
     End Sub
 
-    Private Sub dmode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dmode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dmode.SelectedIndexChanged
         Dim i As Integer
         If dchannel.SelectedIndex = -1 Then Exit Sub
         Me.drange.Items.Clear()
@@ -260,13 +260,13 @@ Partial Public Class M200
                     bRangeConverttable_d(i) = bTDSRangeConvertTable(i)
                 Next
 
-            Case 6, 7, 8, 9, 10, 12, 13, 14, 24, 25, 26, 33, 35, 44, 45 '  salinity, ntu, tworadii, tss, flash, ammonia rage, ammonia ph volt, nitrate, hypochlorous acid, chlorine, phosphorus 1, manganese, silica,humidity
+            Case 6, 7, 8, 9, 10, 12, 13, 14, 24, 25, 26, 33, 35, 37, 44, 45 '  salinity, ntu, tworadii, tss, flash, ammonia rage, ammonia ph volt, nitrate, hypochlorous acid, chlorine, phosphorus 1, manganese, silica,humidity
                 Me.drange.Items.AddRange(New Object() {""})
                 For i = 0 To bRangeConverttable_a.Length - 1
                     bRangeConverttable_d(i) = 0
                 Next
 
-            Case 29, 30, 31 '%gas
+            Case 29, 30, 31, 32 '%gas
                 Me.drange.Items.AddRange(New Object() {"Auto"})
                 For i = 0 To bRangeConverttable_a.Length - 1
                     bRangeConverttable_d(i) = 0
@@ -394,7 +394,7 @@ Partial Public Class M200
     ''' This handler keeps bCurrentTab as the last tab the user was allowed to open. The timer and
     ''' status state follow that tab.
     ''' </summary>
-    Private Sub TabC300_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TabC300_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabC300.SelectedIndexChanged
         'monitors which tab is currently selected
         'setting up the for different views
         If BWSendMode.IsBusy Then Exit Sub

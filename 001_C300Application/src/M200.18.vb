@@ -106,7 +106,7 @@ Partial Public Class M200
         FindRangeForMeter = range
     End Function
 
-    Private Sub chaphmt_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chaphmt_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chaphmt.SelectedIndexChanged
         ' The field is enabled only for choice 1, and only while the selector itself is enabled,
         ' so a disabled selector keeps it disabled.
         If chaphmt.SelectedIndex = 1 AndAlso chaphmt.Enabled = True Then
@@ -116,7 +116,7 @@ Partial Public Class M200
         End If
     End Sub
 
-    Private Sub chbphmt_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chbphmt_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chbphmt.SelectedIndexChanged
         If chbphmt.SelectedIndex = 1 AndAlso chbphmt.Enabled = True Then
             chbpht.Enabled = True
         Else
@@ -124,7 +124,7 @@ Partial Public Class M200
         End If
     End Sub
 
-    Private Sub pidsend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub pidsend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pidsend.Click
         If (MyDeviceDetected = False) Then Exit Sub
         ' The flag is set before RunWorkerAsync, so a second click while a transfer runs returns
         ' here. Without it RunWorkerAsync would throw on a busy worker.
@@ -143,7 +143,7 @@ Partial Public Class M200
         StatusBarPanel1.Text = "Send PID Setup"
     End Sub
 
-    Private Sub pidget_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub pidget_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pidget.Click
         If (MyDeviceDetected = False) Then Exit Sub
         If (bLoadingAndSending = True) Then Exit Sub 'avoid double events
         pidget.BackColor = Color.FromArgb(192, 255, 192)
@@ -158,7 +158,7 @@ Partial Public Class M200
         StatusBarPanel1.Text = "Get PID Setup"
     End Sub
 
-    Private Sub a1type_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub a1type_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles a1type.SelectedIndexChanged
         ' Types 0 and 3 have no mid value, and only type 3 uses a decade, so type 3 swaps the mid
         ' field for the decade field.
         If a1type.SelectedIndex = 0 OrElse a1type.SelectedIndex = 3 Then
@@ -173,7 +173,7 @@ Partial Public Class M200
         End If
     End Sub
 
-    Private Sub a2type_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub a2type_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles a2type.SelectedIndexChanged
         If a2type.SelectedIndex = 0 OrElse a2type.SelectedIndex = 3 Then
             a2mid.Enabled = False
         Else
@@ -186,7 +186,7 @@ Partial Public Class M200
         End If
     End Sub
 
-    Private Sub a3type_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub a3type_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles a3type.SelectedIndexChanged
         If a3type.SelectedIndex = 0 OrElse a3type.SelectedIndex = 3 Then
             a3mid.Enabled = False
         Else
@@ -199,7 +199,7 @@ Partial Public Class M200
         End If
     End Sub
 
-    Private Sub a4type_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub a4type_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles a4type.SelectedIndexChanged
         If a4type.SelectedIndex = 0 OrElse a4type.SelectedIndex = 3 Then
             a4mid.Enabled = False
         Else
@@ -212,7 +212,7 @@ Partial Public Class M200
         End If
     End Sub
 
-    Private Sub a1hold_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub a1hold_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles a1hold.SelectedIndexChanged
         ' Hold choice 0 does not use a fixed value, so that field is enabled for every other
         ' choice.
         If a1hold.SelectedIndex = 0 Then
@@ -222,7 +222,7 @@ Partial Public Class M200
         End If
     End Sub
 
-    Private Sub a2hold_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub a2hold_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles a2hold.SelectedIndexChanged
         If a2hold.SelectedIndex = 0 Then
             a2fixedvalue.Enabled = False
         Else
@@ -230,7 +230,7 @@ Partial Public Class M200
         End If
     End Sub
 
-    Private Sub a3hold_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub a3hold_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles a3hold.SelectedIndexChanged
         If a3hold.SelectedIndex = 0 Then
             a3fixedvalue.Enabled = False
         Else
@@ -238,7 +238,7 @@ Partial Public Class M200
         End If
     End Sub
 
-    Private Sub a4hold_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub a4hold_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles a4hold.SelectedIndexChanged
         If a4hold.SelectedIndex = 0 Then
             a4fixedvalue.Enabled = False
         Else
@@ -246,7 +246,7 @@ Partial Public Class M200
         End If
     End Sub
 
-    Private Sub sp1tp_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub sp1tp_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles sp1tp.SelectedIndexChanged
         ' Only setpoint types 3 and 4 take a second value.
         If sp1tp.SelectedIndex = 3 OrElse sp1tp.SelectedIndex = 4 Then
             sp1v2.Enabled = True
@@ -255,7 +255,7 @@ Partial Public Class M200
         End If
     End Sub
 
-    Private Sub sp2tp_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub sp2tp_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles sp2tp.SelectedIndexChanged
         If sp2tp.SelectedIndex = 3 OrElse sp2tp.SelectedIndex = 4 Then
             sp2v2.Enabled = True
         Else
@@ -263,7 +263,7 @@ Partial Public Class M200
         End If
     End Sub
 
-    Private Sub sp3tp_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub sp3tp_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles sp3tp.SelectedIndexChanged
         If sp3tp.SelectedIndex = 3 OrElse sp3tp.SelectedIndex = 4 Then
             sp3v2.Enabled = True
         Else
@@ -271,35 +271,35 @@ Partial Public Class M200
         End If
     End Sub
 
-    Private Sub sp4tp_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub sp4tp_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles sp4tp.SelectedIndexChanged
         If sp4tp.SelectedIndex = 3 OrElse sp4tp.SelectedIndex = 4 Then
             sp4v2.Enabled = True
         Else
             sp4v2.Enabled = False
         End If
     End Sub
-    Private Sub sp5tp_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub sp5tp_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles sp5tp.SelectedIndexChanged
         If sp5tp.SelectedIndex = 3 OrElse sp5tp.SelectedIndex = 4 Then
             sp5v2.Enabled = True
         Else
             sp5v2.Enabled = False
         End If
     End Sub
-    Private Sub sp6tp_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub sp6tp_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles sp6tp.SelectedIndexChanged
         If sp6tp.SelectedIndex = 3 OrElse sp6tp.SelectedIndex = 4 Then
             sp6v2.Enabled = True
         Else
             sp6v2.Enabled = False
         End If
     End Sub
-    Private Sub sp7tp_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub sp7tp_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles sp7tp.SelectedIndexChanged
         If sp7tp.SelectedIndex = 3 OrElse sp7tp.SelectedIndex = 4 Then
             sp7v2.Enabled = True
         Else
             sp7v2.Enabled = False
         End If
     End Sub
-    Private Sub sp8tp_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub sp8tp_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles sp8tp.SelectedIndexChanged
         If sp8tp.SelectedIndex = 3 OrElse sp8tp.SelectedIndex = 4 Then
             sp8v2.Enabled = True
         Else
@@ -307,7 +307,7 @@ Partial Public Class M200
         End If
     End Sub
 
-    Private Sub pidmode_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub pidmode_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles pidmode.SelectedIndexChanged
         ' Mode 0 uses the relay settings and any other mode the analog ones, so exactly one group
         ' is enabled at a time.
         If (pidmode.SelectedIndex = 0) Then

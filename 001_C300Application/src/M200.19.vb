@@ -22,7 +22,7 @@ Partial Public Class M200
                     Case "System.Boolean", "System.Byte", "System.SByte", "System.Char", "System.Int16", "System.UInt16", _
                          "System.Int32", "System.UInt32", "System.Int64", "System.UInt64", "System.Single", "System.Double", _
                          "System.Decimal", "System.String", "System.DateTime"
-                        Return Type.GetType(typeName)
+                        Return System.Type.GetType(typeName)
                 End Select
             End If
             ' This also catches arrays, enums and any type from another assembly. A file holding
@@ -333,7 +333,7 @@ Partial Public Class M200
     ''' Errors from the device search are passed to HandleException instead of escaping the click
     ''' handler.
     ''' </summary>
-    Private Sub cmdFindDevice_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdFindDevice_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFindDevice.Click
 
         Try
             FindTheHid()

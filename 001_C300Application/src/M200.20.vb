@@ -310,7 +310,7 @@ Partial Public Class M200
    End Sub
 
 
-   Private Sub readmessage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+   Private Sub readmessage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles readmessage.Click
       ' Nothing is sent while BWSendMode is busy; the click is dropped, not queued.
       If BWSendMode.IsBusy = True Then
          Exit Sub
@@ -346,7 +346,7 @@ Partial Public Class M200
 
    End Sub
 
-   Private Sub clearmessage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+   Private Sub clearmessage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles clearmessage.Click
       If BWSendMode.IsBusy = True Then
          Exit Sub
       End If
@@ -379,7 +379,7 @@ Partial Public Class M200
       End Try
    End Sub
 
-   Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+   Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
       ' Only two pages are ever produced. Index 0 draws sMeterSetup and asks for another page; any
       ' other value draws sMeterSetup_Page2 and ends the document.
       Static iPageIndex As Integer

@@ -244,7 +244,7 @@ Partial Public Class M200
         sMeterCal = sMeterCal + "---------------------------------------------------------------------------------------------------------------------------" + vbCrLf
     End Sub
 
-    Private Sub sendpartnumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub sendpartnumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sendpartnumber.Click
         ' Clicks are ignored when no device is detected or a load or send is already running.
         If Not MyDeviceDetected OrElse bLoadingAndSending Then Exit Sub
 
@@ -256,7 +256,7 @@ Partial Public Class M200
         SendParameterNew()
     End Sub
 
-    Private Sub sendserialnumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub sendserialnumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sendserialnumber.Click
         If Not MyDeviceDetected OrElse bLoadingAndSending Then Exit Sub
 
         ' The command is "Y02=" followed by the serial number exactly as typed.
@@ -265,14 +265,14 @@ Partial Public Class M200
         SendParameterNew()
     End Sub
 
-    Private Sub exitbutton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub exitbutton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exitbutton.Click
         ' CancelAsync only requests cancellation. The worker stops when its own code sees the
         ' request, so Close can run while it is still finishing.
         If BWSendMode.IsBusy Then BWSendMode.CancelAsync()
         Me.Close()
     End Sub
 
-    Private Sub metercalreset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub metercalreset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles metercalreset.Click
         ' The empty branches make the click a no-op while the worker is busy or no device is free.
         ' The confirmation dialog is reached only when the device is idle and present.
         If BWSendMode.IsBusy Then
@@ -284,7 +284,7 @@ Partial Public Class M200
         End If
     End Sub
 
-    Private Sub aoutcalreset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub aoutcalreset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles aoutcalreset.Click
         If BWSendMode.IsBusy Then
         ElseIf Not MyDeviceDetected OrElse bLoadingAndSending Then
         ElseIf MessageBox.Show("Do you want to reset the analog calibration?", "Reset Analog Calibration", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.OK Then
@@ -294,7 +294,7 @@ Partial Public Class M200
         End If
     End Sub
 
-    Private Sub about_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub about_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles about.Click
         ' The about box is blocked only during sends and loads; it does not need a detected
         ' device.
         If BWSendMode.IsBusy Then
@@ -305,7 +305,7 @@ Partial Public Class M200
         End If
     End Sub
 
-    Private Sub butPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub butPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butPrint.Click
         ' A running send is ignored silently, while a load or upload in progress gets a message.
         If BWSendMode.IsBusy Then
             Exit Sub

@@ -16,7 +16,7 @@ Partial Public Class M200
 #End Region
 
 #Region "M200 button"
-    Private Sub getall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub getall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles getall.Click
 
         ' These four checks come before any control is cleared, so a refused click leaves the
         ' screen unchanged.
@@ -35,7 +35,7 @@ Partial Public Class M200
         channel_get_Click(channel_get, New System.EventArgs())
     End Sub
 
-    Private Sub sendall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub sendall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sendall.Click
 
         If BWSendMode.IsBusy Then
             Exit Sub
@@ -53,7 +53,7 @@ Partial Public Class M200
         End If
     End Sub
 
-    Private Sub saveFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub saveFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles saveFile.Click
 
         If BWSendMode.IsBusy Then
             Exit Sub
@@ -127,7 +127,7 @@ Partial Public Class M200
         End If
     End Sub
 
-    Private Sub readFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub readFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles readFile.Click
 
         If BWSendMode.IsBusy Then
             Exit Sub
@@ -186,7 +186,7 @@ Partial Public Class M200
 #End Region
 
 #Region "Alarm and clean"
-    Private Sub alarmsend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub alarmsend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles alarmsend.Click
 
         ' This handler does not check BWSendMode.IsBusy, so bLoadingAndSending is its only guard.
         ' RunWorkerAsync throws InvalidOperationException if the worker is still running.
@@ -213,7 +213,7 @@ Partial Public Class M200
         StatusBarPanel1.Text = "Send Alarm/Clean Setup"
     End Sub
 
-    Private Sub alarmget_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub alarmget_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles alarmget.Click
 
         If MyDeviceDetected = False Then Exit Sub
         If bLoadingAndSending Then Exit Sub
@@ -237,7 +237,7 @@ Partial Public Class M200
 #End Region
 
 #Region "System button"
-    Private Sub syssend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub syssend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles syssend.Click
 
         If MyDeviceDetected = False Then Exit Sub
         If bLoadingAndSending Then Exit Sub
@@ -255,7 +255,7 @@ Partial Public Class M200
         StatusBarPanel1.Text = "Send System Setup"
     End Sub
 
-    Private Sub sysget_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub sysget_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sysget.Click
         If MyDeviceDetected = False Then Exit Sub
         If bLoadingAndSending Then Exit Sub
 
@@ -274,7 +274,7 @@ Partial Public Class M200
         StatusBarPanel1.Text = "Get System Setup"
     End Sub
 
-    Private Sub ButSysReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButSysReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButSysReset.Click
 
         If BWSendMode.IsBusy Then
             Exit Sub
@@ -309,7 +309,7 @@ Partial Public Class M200
     ' <summary>
     ' ' This event handler is where the time-consuming work is done.
     ' </summary>
-    Private Sub BWSendMode_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub BWSendMode_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BWSendMode.DoWork
         ' Do some time-consuming work on this thread.
 
         Select Case BWID

@@ -213,7 +213,7 @@ Partial Public Class M200
         BWSendMode.ReportProgress(iProgress)
     End Sub
 
-    Private Sub BWSendMode_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs)
+    Private Sub BWSendMode_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles BWSendMode.ProgressChanged
         ' A Value outside Minimum..Maximum throws, so the bar's Maximum must cover every step
         ' count reported: 21 for one channel and 26 for two in BWSendMeasurementSetup.
         NewProgressBar.Value = e.ProgressPercentage
@@ -221,7 +221,7 @@ Partial Public Class M200
 
 #Region "C300_Form_control"
 
-    Private Sub C300_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub C300_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' The exit prompt appears only when bIsM200 is set; otherwise the form closes without
         ' asking.
@@ -241,7 +241,7 @@ Partial Public Class M200
 
     End Sub
 
-    Private Sub C300_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub C300_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Ends the whole application, not just this form.
         System.Windows.Forms.Application.Exit()
     End Sub
@@ -491,7 +491,7 @@ Partial Public Class M200
     ''' display, analog output, setpoint, relay, system and hold. pH and DO are skipped when no
     ''' channel has sensor type index 0 or 3.
     ''' </summary>
-    Private Sub BWSendMode_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub BWSendMode_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BWSendMode.RunWorkerCompleted
 
         ' Cleared before any chained handler below runs, so the next section is not refused as
         ' busy.
@@ -735,7 +735,7 @@ Partial Public Class M200
 
 #Region "Print"
 
-    Private Sub butPrintCal_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub butPrintCal_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butPrintCal.Click
 
 
         ' Printing is refused while a transfer runs. sMeterCal is rebuilt by CreateMeterCalString
@@ -759,7 +759,7 @@ Partial Public Class M200
 
     End Sub
 
-    Private Sub PrintDocument2_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub PrintDocument2_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument2.PrintPage
 
         Dim MyBottomMargin As Integer
         Dim MyLeftMargin As Integer
@@ -798,7 +798,7 @@ Partial Public Class M200
 
 #Region "Load"
 
-    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
         If BWSendMode.IsBusy Then Exit Sub
         System.Diagnostics.Process.Start("IExplore", "http://www.vendor.example/pro")
 
@@ -866,7 +866,7 @@ Partial Public Class M200
         butPrintCal.Enabled = False
     End Sub
 
-    Private Sub ButSendCommand_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButSendCommand_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButSendCommand.Click
         Dim ex As Exception
 
 
@@ -908,7 +908,7 @@ Partial Public Class M200
 
     End Sub
 
-    Private Sub messages_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub messages_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles messages.KeyPress
         ' Enter is not added to the buffer, so the sent command never ends with a carriage return.
         If (e.KeyChar = Chr(13)) Then
         Else
@@ -923,7 +923,7 @@ Partial Public Class M200
     ''' Both lists are rebuilt from scratch, which drops any earlier selection. Mode 0 offers relays
     ''' 1 or 3 and 2 or 4, mode 1 only 3 and 4, and any other index leaves both lists empty.
     ''' </summary>
-    Private Sub relaymode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub relaymode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles relaymode.SelectedIndexChanged
         firstrelay.Items.Clear()
         secondrelay.Items.Clear()
         Select Case relaymode.SelectedIndex

@@ -61,7 +61,7 @@ Partial Public Class M200
     End Sub
 
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendButton.Click
 
 
         If Not MyDeviceDetected Then
@@ -126,7 +126,7 @@ Partial Public Class M200
     ''' Toggles logging. Turning it on needs a file; result is set by cbSaveComments_Click and tells
     ''' whether the dialog was cancelled.
     ''' </summary>
-    Private Sub datalogbutton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub datalogbutton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles datalogbutton.Click
 
 
         If Not MyDeviceDetected Then
@@ -184,7 +184,7 @@ Partial Public Class M200
     ''' <summary>
     ''' Writes the comment box into the log file, asking for a file first if none is chosen.
     ''' </summary>
-    Private Sub savecomments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub savecomments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles savecomments.Click
 
 
         'save the textbox to the file
@@ -278,7 +278,7 @@ Partial Public Class M200
 
     End Sub
 
-    Private Sub cbSaveComments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbSaveComments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSaveComments.Click
 
         ' Create an instance of the SaveFileDialog class.
         Dim SaveFileDialog1 As New SaveFileDialog
@@ -309,7 +309,7 @@ Partial Public Class M200
 
     End Sub
 
-    Private Sub interval_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub interval_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles interval.TextChanged
         ' An empty box returns early so clearing the field does not raise a warning.
         If interval.Text = "" Then
             Exit Sub
@@ -532,7 +532,7 @@ Partial Public Class M200
     ''' <summary>
     ''' Timer tick that starts one background read.
     ''' </summary>
-    Private Sub datalogtimer_Elapsed(ByVal sender As System.Object, ByVal e As System.Timers.ElapsedEventArgs)
+    Private Sub datalogtimer_Elapsed(ByVal sender As System.Object, ByVal e As System.Timers.ElapsedEventArgs) Handles datalogtimer.Elapsed
 
         ' Get the data from the M200 (based on the BWID variable)
 

@@ -671,7 +671,7 @@ Partial Public Class M200
     ''' Starts the background send of the channel calibration settings. Does nothing when no
     ''' instrument is detected or while another load or send is running.
     ''' </summary>
-    Private Sub channel_send_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub channel_send_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles channel_send.Click
         If MyDeviceDetected = False Then
             Exit Sub
         End If
@@ -698,7 +698,7 @@ Partial Public Class M200
         BWSendMode.RunWorkerAsync()
         StatusBarPanel1.Text = "Send Channel Setup"
     End Sub
-    Private Sub channel_get_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub channel_get_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles channel_get.Click
         If MyDeviceDetected = False Then
             Exit Sub
         End If

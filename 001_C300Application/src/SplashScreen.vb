@@ -29,9 +29,9 @@ Public Class SplashScreen
         ' The timer interval is set in the designer to 3000 ms, so meter detection starts three
         ' seconds after the splash appears.
         SplashTimer.Enabled = True
-        ' These are reset before detection so that a failed password read leaves 0 rather than a
+        ' These are reset before detection so that a failed read leaves 0 rather than a
         ' value from earlier.
-        bLockStatus = False
+        LockStatus = 0
         iPasswordValue = 0
     End Sub
 
