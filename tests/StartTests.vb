@@ -13,7 +13,7 @@ Public Class StartTests
         Dim splash = TestUi.Show(New SplashScreen())
         Assert.True(TestUi.PumpUntil(Function() splash.IsDisposed))
         Dim opened = Application.OpenForms.Cast(Of Form)().Last()
-        If Not TypeOf opened Is SelectMeter Then Assert.True(TestUi.WaitIdle(opened))
+        If TypeOf opened Is C300 OrElse TypeOf opened Is M200 Then Assert.True(TestUi.WaitIdle(opened))
         Return opened
     End Function
 
@@ -37,6 +37,33 @@ Public Class StartTests
         Dim m200 = TestUi.Find(Of M200)()
         Assert.True(TestUi.WaitIdle(m200))
         Assert.StartsWith("52121556", m200.partnumber.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ALockedMeterAsksForItsOwnPasswordOrOpensTheWindowReadOnly()
+        MeterStandIn.SetValue("2800", "1")
+        MeterStandIn.SetValue("0100", "01234")
+        Dim prompt = Assert.IsType(Of MasterPassword)(StartWith("58001316"))
+        TestUi.Click(prompt.ButtonOK)
+        Assert.Equal("Please enter the password", prompt.LabelMessage.Text)
+        prompt.TextBoxPassword.Text = "4321"
+        TestUi.Click(prompt.ButtonOK)
+        Assert.Equal("Wrong password", prompt.LabelMessage.Text)
+        Assert.Null(TestUi.Find(Of C300)())
+        prompt.TextBoxPassword.Text = "1234"
+        TestUi.Click(prompt.ButtonOK)
+        Dim full = TestUi.Find(Of C300)()
+        Assert.True(TestUi.WaitIdle(full))
+        Assert.True(full.sendall.Enabled)
+        Assert.Equal("01234", full.masterpass.Text)
+        TestUi.CloseAll()
+
+        prompt = Assert.IsType(Of MasterPassword)(StartWith("58001316"))
+        TestUi.Click(prompt.ButtonReadOnly)
+        Dim readOnlyWindow = TestUi.Find(Of C300)()
+        Assert.True(TestUi.WaitIdle(readOnlyWindow))
+        Assert.False(readOnlyWindow.sendall.Enabled)
+        Assert.Equal("*"c, readOnlyWindow.masterpass.PasswordChar)
     End Sub
 
 End Class

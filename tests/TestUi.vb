@@ -148,8 +148,10 @@ Public Module TestUi
     End Sub
 
     Private Function FindFileDialog(f As Form) As Object
+        ' Only a modal dialog's form; its owner field is typed CommonDialog, so test the value.
+        If Not f.Modal Then Return Nothing
         For Each fi In f.GetType().GetFields(Flags)
-            If GetType(FileDialog).IsAssignableFrom(fi.FieldType) Then Return fi.GetValue(f)
+            If TypeOf fi.GetValue(f) Is FileDialog Then Return fi.GetValue(f)
         Next
         Return Nothing
     End Function

@@ -74,7 +74,7 @@ Partial Class MasterPassword
         '
         Me.ButtonReadOnly.BackColor = System.Drawing.SystemColors.Control
         Me.ButtonReadOnly.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ButtonReadOnly.Location = New System.Drawing.Point(270, 112)
+        Me.ButtonReadOnly.Location = New System.Drawing.Point(304, 112)
         Me.ButtonReadOnly.Name = "ButtonReadOnly"
         Me.ButtonReadOnly.Size = New System.Drawing.Size(150, 32)
         Me.ButtonReadOnly.TabIndex = 2
@@ -87,7 +87,7 @@ Partial Class MasterPassword
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(446, 162)
+        Me.ClientSize = New System.Drawing.Size(480, 162)
         Me.Controls.Add(Me.ButtonReadOnly)
         Me.Controls.Add(Me.ButtonOK)
         Me.Controls.Add(Me.LabelMessage)

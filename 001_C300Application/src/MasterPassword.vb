@@ -3,8 +3,9 @@ Public Class MasterPassword
 
 
     Private Sub MasterPassword_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        'close the application if the password form is closed
-        If butOKClicked = 0 Then
+        'close the application if the password form is closed; Application.Exit closes this form
+        'again, so it is called only once (Mono's Application.Exit has no guard of its own)
+        If butOKClicked = 0 And e.CloseReason <> CloseReason.ApplicationExitCall Then
             Application.Exit()
         End If
     End Sub

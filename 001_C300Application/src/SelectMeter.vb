@@ -3,8 +3,9 @@ Public Class SelectMeter
 
 
     Private Sub SelectMeter_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        'close the application if courtesy form is closed
-        If butOKClicked = 0 Then
+        'close the application if courtesy form is closed; Application.Exit closes this form again,
+        'so it is called only once
+        If butOKClicked = 0 And e.CloseReason <> CloseReason.ApplicationExitCall Then
             Application.Exit()
         End If
     End Sub
