@@ -1,6 +1,5 @@
 Option Strict Off
 Option Explicit On
-Imports System.Drawing
 
 Partial Public Class C300
     Inherits System.Windows.Forms.Form
