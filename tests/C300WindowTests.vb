@@ -26,9 +26,7 @@ Public Class C300WindowTests
 
     ''' <summary>Pumps until no job runs and no chain is pending.</summary>
     Private Shared Sub Idle(f As C300, Optional ms As Integer = 60000)
-        Dim bw = CType(TestUi.Field(f, "_BWSendMode"), ComponentModel.BackgroundWorker)
-        TestUi.Pump(100)
-        Assert.True(TestUi.PumpUntil(Function() Not bw.IsBusy AndAlso Not CBool(TestUi.Field(f, "getOrsendALL")) AndAlso Not CBool(TestUi.Field(f, "bLoadingAndSending")), ms))
+        Assert.True(TestUi.WaitIdle(f, ms))
     End Sub
 
     Private Shared Function C(f As Form, name As String) As Control

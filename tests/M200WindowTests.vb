@@ -18,21 +18,17 @@ Public Class M200WindowTests
         MeterStandIn.Reset()
     End Sub
 
-    Private Shared Function Idle(f As M200) As Boolean
-        Return Not f.BWSendMode.IsBusy AndAlso Not CBool(TestUi.Field(f, "bLoadingAndSending")) AndAlso Not CBool(TestUi.Field(f, "getOrsendALL"))
-    End Function
-
     ''' <summary>Opens the window with that meter (Nothing: none) and waits for its first get all.</summary>
     Private Shared Function Open(part As String) As M200
         If part Is Nothing Then MeterStandIn.Detach() Else MeterStandIn.Attach(part)
         Dim f = TestUi.Show(New M200())
-        Assert.True(TestUi.PumpUntil(Function() Idle(f)))
+        Assert.True(TestUi.WaitIdle(f, 30000))
         Return f
     End Function
 
     Private Shared Sub ClickAndWait(f As M200, target As Control)
         TestUi.Click(target)
-        Assert.True(TestUi.PumpUntil(Function() Idle(f)), target.Name)
+        Assert.True(TestUi.WaitIdle(f, 30000), target.Name)
     End Sub
 
     ''' <summary>The commands the meter received since n commands.</summary>
@@ -159,7 +155,7 @@ Public Class M200WindowTests
         MeterStandIn.SetValue("MV00", "+6.5000")
         Assert.True(TestUi.PumpUntil(Function() f.LMeasure_A.Text.Contains("6.5000")))
         f.TabC300.SelectedIndex = 0
-        Assert.True(TestUi.PumpUntil(Function() Idle(f)))
+        Assert.True(TestUi.WaitIdle(f, 30000))
     End Sub
 
     <Fact>
@@ -178,7 +174,7 @@ Public Class M200WindowTests
         TestUi.Click(f.datalogbutton)
         Assert.True(TestUi.PumpUntil(Function() f.datasaved.Text = "2"))
         TestUi.Click(f.datalogbutton)
-        Assert.True(TestUi.PumpUntil(Function() Idle(f)))
+        Assert.True(TestUi.WaitIdle(f, 30000))
         f.comments.Text = "a comment"
         TestUi.Click(f.savecomments)
 

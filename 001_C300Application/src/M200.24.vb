@@ -176,28 +176,10 @@ Partial Public Class M200
     End Function
 
     ''' <summary>
-    ''' Shows a modal box, so the calling thread waits until the user dismisses it.
+    ''' The same modal box as the C300 window's.
     ''' </summary>
-    Public Shared Sub HandleException _
-  (ByVal moduleName As String, ByVal e As Exception)
-
-        Try
-
-            Dim message As String
-            Dim caption As String
-
-            message = "Exception: " & e.Message & ControlChars.CrLf & _
-              "Module: " & moduleName & ControlChars.CrLf & _
-              "Method: " & e.TargetSite.Name
-
-            caption = "Unexpected Exception"
-
-            MessageBox.Show(message, caption, MessageBoxButtons.OK)
-
-        Finally
-
-        End Try
-
+    Public Shared Sub HandleException(ByVal moduleName As String, ByVal e As Exception)
+        C300.HandleException(moduleName, e)
     End Sub
 
     Private Sub GetVendorAndProductIDsFromTextBoxes _
