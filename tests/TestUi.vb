@@ -12,6 +12,7 @@ Public Module TestUi
 
     Private ReadOnly answers As New Queue(Of Tuple(Of DialogResult, String))
     Private answerTimer As Windows.Forms.Timer
+    Private previewTicks As Integer
     ''' <summary>The texts of the message boxes answered, newest last.</summary>
     Public ReadOnly DialogTexts As New List(Of String)
 
@@ -129,6 +130,10 @@ Public Module TestUi
                 f.DialogResult = answers.Dequeue().Item1
                 Return
             ElseIf TypeOf f Is PrintPreviewDialog Then
+                ' Closed once the preview holds its pages, or after 30 s without them.
+                previewTicks += 1
+                If Field(CType(f, PrintPreviewDialog).PrintPreviewControl, "page_infos") Is Nothing AndAlso previewTicks < 100 Then Return
+                previewTicks = 0
                 answers.Dequeue()
                 f.Close()
                 Return
