@@ -298,7 +298,12 @@ Partial Public Class C300
                  Or Mid(sLastString, 7, 8) = "52003525" Or Mid(sLastString, 7, 8) = "52003526" _
                  Or Mid(sLastString, 7, 8) = "52003527" Or Mid(sLastString, 7, 8) = "52003528" _
                 Or Mid(sLastString, 7, 8) = "52003529" Or Mid(sLastString, 7, 8) = "52003581" _
-                Or Mid(sLastString, 7, 8) = "52003748" _
+                Or Mid(sLastString, 7, 8) = "52003748" Or Mid(sLastString, 7, 8) = "52003583" _
+                Or Mid(sLastString, 7, 8) = "52003693" Or Mid(sLastString, 7, 8) = "52003697" _
+                Or Mid(sLastString, 7, 8) = "52005433" Or Mid(sLastString, 7, 8) = "52005464" _
+                Or Mid(sLastString, 7, 8) = "52005465" _
+                 Or Mid(sLastString, 7, 8) = "30018467" _
+                 Or Mid(sLastString, 7, 8) = "30018468" _
                  Or Mid(sLastString, 7, 8) = "52003857" Then
                         iSensorConnected(1) = 0
                         ' for FU new SDI12 channel module part number 3001209
@@ -316,9 +321,8 @@ Partial Public Class C300
                     ElseIf Mid(sLastString, 7, 8) = "30013675" Then
                         iSensorConnected(1) = 5
                     Else
-                        ' The channel B list is shorter than channel A's. 52003583, 52003693,
-                        ' 52003697, 52005433, 52005464, 52005465, 30018467 and 30018468 reach this
-                        ' default of 1 on channel B, while on channel A they give 0.
+                        ' Any part number not listed above is treated as connection type 1, as on
+                        ' channel A.
                         iSensorConnected(1) = 1
                     End If
                 Else
