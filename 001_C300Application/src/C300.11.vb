@@ -430,6 +430,7 @@ Partial Public Class C300
             Catch except As Exception
 
                 HandleException(Me.Name, except)
+                SendButton.Enabled = True
 
             End Try
 
@@ -690,6 +691,7 @@ Partial Public Class C300
                 End If  ' if outputbytelength>0
 
             End If 'ReadHandle <> INVALID_HANDLE_VALUE
+            Return 1
 
         Catch ex As Exception
 
@@ -717,6 +719,7 @@ Partial Public Class C300
         Try
 
             ReadingSuccess = False
+            iRetCode = 1
 
             If (ReadHandle <> -1) And (WriteHandle <> -1) Then
 
@@ -818,6 +821,7 @@ Partial Public Class C300
         Catch ex As Exception
 
             HandleException(Me.Name, ex)
+            Return 1
 
         End Try
 
@@ -863,7 +867,7 @@ Partial Public Class C300
                                 End If
                                 DataStore(Index) = DataRead(Index)
                             Next
-                            NewString = System.Text.Encoding.ASCII.GetString(DataRead, 1, Index)
+                            NewString = System.Text.Encoding.ASCII.GetString(DataRead, 1, Index - 1)
                             ' In datalog or single-measurement mode the reply is stored only in
                             ' sLastString and the window is left alone. This is the only place in
                             ' this method that sets sLastString.
@@ -1002,92 +1006,102 @@ Partial Public Class C300
 
         ' The first save for a file creates or truncates it and writes the header. AppendFlag then
         ' makes every later save append.
-        If (AppendFlag = True) Then                             ' appendflag previously set so that once open stream stays open
-            Try
-                newFile = New FileStream(fileName, FileMode.Append)
-                newWriter = New BinaryWriter(newFile)
-            Catch ex As Exception
-                ' If the file cannot be opened for appending, logging is switched off and the
-                ' string buffers are cleared before returning.
-                cbDatalogFlag = False
-                UseString = ""
-                WriteString = ""
-                InBuff = ""
-                MsgBox("File output error.  Is file open in another program?")
-                Exit Sub
-            End Try
-
-        Else
-            
-            newFile = New FileStream(fileName, FileMode.Create)
-            newWriter = New BinaryWriter(newFile)
-            NewString = "Quadalor 200CR Data Collection" & vbNewLine
-
-            ' Each character is written as one byte. Code points 0 to 255 keep their value and
-            ' anything higher becomes "?" (63). For example, "é" is written as E9 and "€" as 3F,
-            ' and vbNewLine gives 0D 0A.
-            For i = 1 To Len(NewString)
-                ct = Mid(NewString, i, 1)
-                ictemp = Convert.ToInt32(ct)
-
-                If ictemp >= 0 And ictemp <= 255 Then
-
-                    SaveByte = CByte(ictemp)
-
-                Else
-                    SaveByte = 63 ' write a ?
-
-                End If
-                newWriter.Write(SaveByte)
-
-            Next
-            NewString = "Date, Time, AP Value, AP Units,"
-            NewString = NewString + "As Value, AsUnits, BP Value, BP Units,"
-            NewString = NewString + "Bs Value, BS Units" & vbNewLine
-
-            For i = 1 To Len(NewString)
-                ct = Mid(NewString, i, 1)
-                ictemp = Convert.ToInt32(ct)
-
-                If ictemp >= 0 And ictemp <= 255 Then
-
-                    SaveByte = CByte(ictemp)
-
-                Else
-                    SaveByte = 63 ' write a ?
-
-                End If
-                newWriter.Write(SaveByte)
-
-            Next
-
-            AppendFlag = True ' next time append instead of overwriteing file
-        End If ' ELSE appendflag=TRUE
-
-        ' The comment is framed by line breaks so it sits on its own line in the file.
-        NewString = vbNewLine & comments.Text & vbNewLine
-        For i = 1 To Len(NewString)
-            ct = Mid(NewString, i, 1)
-            ictemp = Convert.ToInt32(ct)
-
-            If ictemp >= 0 And ictemp <= 255 Then
-
-                SaveByte = CByte(ictemp)
+        Try
+            If (AppendFlag = True) Then                             ' appendflag previously set so that once open stream stays open
+                Try
+                    newFile = New FileStream(fileName, FileMode.Append)
+                    newWriter = New BinaryWriter(newFile)
+                Catch ex As Exception
+                    ' If the file cannot be opened for appending, logging is switched off and the
+                    ' string buffers are cleared before returning.
+                    cbDatalogFlag = False
+                    UseString = ""
+                    WriteString = ""
+                    InBuff = ""
+                    MsgBox("File output error.  Is file open in another program?")
+                    Exit Sub
+                End Try
 
             Else
-                SaveByte = 63 ' write a ?
+            
+                Try
+                    newFile = New FileStream(fileName, FileMode.Create)
+                    newWriter = New BinaryWriter(newFile)
+                Catch ex As Exception
+                    MsgBox("File output error.  Is file open in another program?")
+                    Exit Sub
+                End Try
+                NewString = "Quadalor 200CR Data Collection" & vbNewLine
 
-            End If
-            newWriter.Write(SaveByte)
+                ' Each character is written as one byte. Code points 0 to 255 keep their value and
+                ' anything higher becomes "?" (63). For example, "é" is written as E9 and "€" as 3F,
+                ' and vbNewLine gives 0D 0A.
+                For i = 1 To Len(NewString)
+                    ct = Mid(NewString, i, 1)
+                    ictemp = Convert.ToInt32(ct)
 
-        Next
-        ' The comments box is emptied only after its text has been written.
-        comments.Text = ""
-        ' The writer is closed before its stream, and the file is closed after every save. Only
-        ' fileName and AppendFlag carry over to the next save.
-        newWriter.Close() 'Close the BinaryWriter
+                    If ictemp >= 0 And ictemp <= 255 Then
 
-        newFile.Close() 'Close the FileStream
+                        SaveByte = CByte(ictemp)
+
+                    Else
+                        SaveByte = 63 ' write a ?
+
+                    End If
+                    newWriter.Write(SaveByte)
+
+                Next
+                NewString = "Date, Time, AP Value, AP Units,"
+                NewString = NewString + "As Value, AsUnits, BP Value, BP Units,"
+                NewString = NewString + "Bs Value, BS Units" & vbNewLine
+
+                For i = 1 To Len(NewString)
+                    ct = Mid(NewString, i, 1)
+                    ictemp = Convert.ToInt32(ct)
+
+                    If ictemp >= 0 And ictemp <= 255 Then
+
+                        SaveByte = CByte(ictemp)
+
+                    Else
+                        SaveByte = 63 ' write a ?
+
+                    End If
+                    newWriter.Write(SaveByte)
+
+                Next
+
+                AppendFlag = True ' next time append instead of overwriteing file
+            End If ' ELSE appendflag=TRUE
+
+            ' The comment is framed by line breaks so it sits on its own line in the file.
+            NewString = vbNewLine & comments.Text & vbNewLine
+            For i = 1 To Len(NewString)
+                ct = Mid(NewString, i, 1)
+                ictemp = Convert.ToInt32(ct)
+
+                If ictemp >= 0 And ictemp <= 255 Then
+
+                    SaveByte = CByte(ictemp)
+
+                Else
+                    SaveByte = 63 ' write a ?
+
+                End If
+                newWriter.Write(SaveByte)
+
+            Next
+            ' The comments box is emptied only after its text has been written.
+            comments.Text = ""
+            ' The writer is closed before its stream, and the file is closed after every save. Only
+            ' fileName and AppendFlag carry over to the next save.
+            newWriter.Close() 'Close the BinaryWriter
+
+            newFile.Close() 'Close the FileStream
+        Finally
+            If newWriter IsNot Nothing Then newWriter.Close()
+            If newFile IsNot Nothing Then newFile.Close()
+        End Try
 
         Exit Sub
 
