@@ -167,6 +167,10 @@ Public Class C300WindowTests
         Dim csv = IO.Path.Combine(IO.Path.GetTempPath(), "c300log.csv")
         IO.File.Delete(csv)
         Dim f = Open("58001316", "MV00=+7.0000", "MU00=pH")
+        TestUi.Answer(DialogResult.OK)
+        TestUi.Answer(DialogResult.OK)
+        C(f, "interval").Text = ","
+        Assert.Equal("", C(f, "interval").Text)
         C(f, "interval").Text = "0"
         TestUi.Answer(DialogResult.OK, csv)
         TestUi.Answer(DialogResult.OK)

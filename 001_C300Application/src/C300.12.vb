@@ -70,8 +70,10 @@ Partial Public Class C300
             ' Drops the last character, on the assumption that the last keystroke was the bad one.
             ' Changing the text raises TextChanged again, so what is left gets checked again.
             sgnal = Len(tbox.Text)
-            tbox.Select(sgnal - 1, 1)
-            tbox.SelectedText = ""
+            If sgnal > 0 Then
+                tbox.Select(sgnal - 1, 1)
+                tbox.SelectedText = ""
+            End If
             tbox.Select()
 
         End If
@@ -130,8 +132,23 @@ Partial Public Class C300
 
                 End Try
             Else
-                OutStream = New System.IO.FileStream(fileName, IO.FileMode.Create)
-                BW = New System.IO.BinaryWriter(OutStream)
+                Try
+                    OutStream = New System.IO.FileStream(fileName, IO.FileMode.Create)
+                    BW = New System.IO.BinaryWriter(OutStream)
+
+                Catch ex As Exception
+
+                    ' error handling
+                    cbDatalogFlag = False
+                    sLastString = ""
+
+                    MsgBox("File output error.  Is file open in another program?")
+                    datalogbutton.Text = "Datalog"
+                    datalogbutton.BackColor = System.Drawing.SystemColors.ActiveBorder
+                    datasaved.BackColor = System.Drawing.SystemColors.ActiveBorder
+                    Exit Sub
+
+                End Try
 
                 ' The header is written only when the file is created: the form title, a title
                 ' line and the column names.
