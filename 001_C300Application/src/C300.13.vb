@@ -328,7 +328,7 @@ Partial Public Class C300
             tempstring = Mid$(tempstring, 1, 6)
             Try
 
-                tmpDouble = Convert.ToDouble(tempstring) * 1000.0
+                tmpDouble = Convert.ToDouble(tempstring, New CultureInfo("en-US", False)) * 1000.0
             Catch ex As Exception
 
                 tmpDouble = 0
@@ -336,11 +336,11 @@ Partial Public Class C300
             End Try
             Convermeasurements = tmpDouble
         Else
-            MegaFlag = InStr(tempstring, "M")
+            MegaFlag = InStr(Replace(tempstring, "PPM", ""), "M")
             If MegaFlag <> 0 Then
                 tempstring = Mid$(tempstring, 1, 6)
                 Try
-                    tmpDouble = Convert.ToDouble(tempstring) * MEGA
+                    tmpDouble = Convert.ToDouble(tempstring, New CultureInfo("en-US", False)) * MEGA
                 Catch ex As Exception
 
                     tmpDouble = 0
@@ -352,7 +352,7 @@ Partial Public Class C300
                 If MicroFlag <> 0 Then
                     tempstring = Mid$(tempstring, 1, 6)
                     Try
-                        tmpDouble = Convert.ToDouble(tempstring) * MICRO
+                        tmpDouble = Convert.ToDouble(tempstring, New CultureInfo("en-US", False)) * MICRO
                     Catch ex As Exception
 
                         tmpDouble = 0
@@ -364,7 +364,7 @@ Partial Public Class C300
                     If MilliFlag <> 0 Then
                         tempstring = Mid$(tempstring, 1, 6)
                         Try
-                            tmpDouble = Convert.ToDouble(tempstring) * 0.001
+                            tmpDouble = Convert.ToDouble(tempstring, New CultureInfo("en-US", False)) * 0.001
                         Catch ex As Exception
 
                             tmpDouble = 0
@@ -376,7 +376,7 @@ Partial Public Class C300
                         If PPBFlag <> 0 Then
                             tempstring = Mid$(tempstring, 1, 6)
                             Try
-                                tmpDouble = Convert.ToDouble(tempstring) * 1000
+                                tmpDouble = Convert.ToDouble(tempstring, New CultureInfo("en-US", False)) * 0.001
                             Catch ex As Exception
 
                                 tmpDouble = 0
@@ -388,7 +388,7 @@ Partial Public Class C300
                             If PPMFlag <> 0 Then
                                 tempstring = Mid$(tempstring, 1, 6)
                                 Try
-                                    tmpDouble = Convert.ToDouble(tempstring)
+                                    tmpDouble = Convert.ToDouble(tempstring, New CultureInfo("en-US", False))
                                 Catch ex As Exception
 
                                     tmpDouble = 0
@@ -400,7 +400,7 @@ Partial Public Class C300
                                 If PPKFlag <> 0 Then
                                     tempstring = Mid$(tempstring, 1, 6)
                                     Try
-                                        tmpDouble = Convert.ToDouble(tempstring) * 0.001
+                                        tmpDouble = Convert.ToDouble(tempstring, New CultureInfo("en-US", False)) * 0.001
                                     Catch ex As Exception
 
                                         tmpDouble = 0
@@ -410,7 +410,7 @@ Partial Public Class C300
                                 Else
                                     tempstring = Mid$(tempstring, 1, 6)
                                     Try
-                                        tmpDouble = Convert.ToDouble(tempstring)
+                                        tmpDouble = Convert.ToDouble(tempstring, New CultureInfo("en-US", False))
                                     Catch ex As Exception
 
                                         tmpDouble = 0
