@@ -556,7 +556,7 @@ Partial Public Class C300
             'S 601 (mult b)
             CommandText = "S0601=" + dCellMultiplier(1).ToString("f4", New System.Globalization.CultureInfo("en-US", False))
             GetCommandString = "G0601"
-            CorrectString = "G0601=" + bcellm.Text
+            CorrectString = "G0601="
             send_error = SendParameterNew()
             iPercent = iPercent + 1
             BWSendMode.ReportProgress(iPercent)
@@ -781,7 +781,7 @@ Partial Public Class C300
             Try
                 dCellMultiplier(1) = Convert.ToDouble(bcellm.Text)
             Catch e1
-                dCellMultiplier(1) = 1.0
+                dCellMultiplier(1) = 0.1
             End Try
             bcellm.Text = dCellMultiplier(1).ToString("f4")
 
