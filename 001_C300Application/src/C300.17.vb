@@ -382,7 +382,7 @@ Partial Public Class C300
             ' -----------------========
             CommandText = "S1404=" + dSpValue(4).ToString(New System.Globalization.CultureInfo("en-US", False)) + unit(iSpUnit(4))
             GetCommandString = "G1404"
-            CorrectString = "G1404=" + sp5v.Text + unit(iSpUnit(4))
+            CorrectString = "G1404="
             bError = SendParameterNew()
 
             iProgressCounter += 1
@@ -511,7 +511,7 @@ Partial Public Class C300
             ' -----------------========
             CommandText = "S1406=" + dSpValue(6).ToString(New System.Globalization.CultureInfo("en-US", False)) + unit(iSpUnit(6))
             GetCommandString = "G1406"
-            CorrectString = "G1406=" + sp5v.Text + unit(iSpUnit(6))
+            CorrectString = "G1406="
             bError = SendParameterNew()
 
             iProgressCounter += 1

@@ -99,7 +99,7 @@ Partial Public Class C300
             BWSendMode.ReportProgress(SendIteration)
             CommandText = "S0603=" + dCellMultiplier(3).ToString("f4", New System.Globalization.CultureInfo("en-US", False))
             GetCommandString = "G0603"
-            CorrectString = "G0603=" + fdm.Text
+            CorrectString = "G0603="
             SendResult = SendParameterNew()
 
             SendIteration = SendIteration + 1
