@@ -282,7 +282,7 @@ Partial Public Class C300
 
         CommandText = "S1703=" & iRDelay(3).ToString("D3")
         GetCommandString = "G1703"
-        CorrectString = "G1703=" + r4delay.Text
+        CorrectString = "G1703="
         status = SendParameterNew()
         nStepNumber += 1
         BWSendMode.ReportProgress(nStepNumber)
