@@ -637,8 +637,7 @@ Partial Public Class C300
             ' command F3.
             ResponsePrefix = "F" & x.ToString("d1") & "="
             SendandReadNew()
-            ' byReceivedData is not assigned in this loop.
-            If byReceivedData = 0 And Mid(sLastString, 1, 3) = ResponsePrefix Then
+            If Mid(sLastString, 1, 3) = ResponsePrefix Then
                 ' Characters 4 onward are the text after the three-character prefix, up to 50
                 ' characters. Lines are appended to sMessage, and nothing in this method clears it
                 ' first.
@@ -737,10 +736,9 @@ Partial Public Class C300
             chbrrca.Text = sChBRRCa
             chbrgs.Text = sChBRgs
             chbrga.Text = sChBRga
-            ' The message text is written only for models 1, 7, 2 and 8. For other models the
-            ' messages box keeps its previous text, even though the messages were read.
-            messages.Text = sMessage
         End If
+        ' The message text is written for every model, because the messages are read for all.
+        messages.Text = sMessage
     End Sub
 
     ''' <summary>
