@@ -67,7 +67,7 @@ Partial Public Class C300
 		pidtd.Text = dPIDTd.ToString("f4")
 
 		If pidspunit.SelectedIndex < 0 Then
-			sp4_unit.SelectedIndex = 2
+			pidspunit.SelectedIndex = 2
 		End If
 		Try
 			iPIDUnit = pidspunit.SelectedIndex
@@ -492,14 +492,21 @@ Partial Public Class C300
 				iPIDFirstAout = iPIDFirstRelay
 			Catch ex As Exception
 				iPIDFirstRelay = 0
-				iPIDFirstRelay = 0
+				iPIDFirstAout = 0
 			End Try
 			Try
 				iPIDSecondRelay = Convert.ToByte(Mid(sLastString, 9, 1))
 				iPIDSecondAout = iPIDSecondRelay
 			Catch ex As Exception
 				iPIDSecondRelay = 0
+				iPIDSecondAout = 0
 			End Try
+		Else
+			iPIDMode = 0
+			iPIDFirstRelay = 0
+			iPIDFirstAout = 0
+			iPIDSecondRelay = 0
+			iPIDSecondAout = 0
 		End If
 
 		' Relay mode is read only when the PID mode is 0 (relay); in any other mode iPIDRelayMode
