@@ -82,8 +82,8 @@ ByVal e As System.EventArgs) Handles dmode.SelectedIndexChanged
                 For i = 0 To bRangeConverttable_a.Length - 1
                     bRangeConverttable_d(i) = bTDSRangeConvertTable(i)
                 Next i
-            ' Mode 37 gets a blank range here, but ConvertRangeForMeter has no case for it and
-            ' returns 0.
+            ' Mode 37 gets a blank range here, and ConvertRangeForMeter sends the no-range code
+            ' for it.
             Case 6 To 10, 12 To 14, 24 To 26, 33 To 35, 37, 44, 45, 56, 66, 75    'salinity, temperature, ph glass
                 'and general sensors - no range should be shown
                 drange.Items.AddRange(New Object() {""})
@@ -255,8 +255,8 @@ ByVal e As System.EventArgs) Handles dmode.SelectedIndexChanged
             Case 4, 5       'TDS
                 iMode = bPCTDSRangeToMeter(sender.SelectedIndex)
             ' Modes with a fixed range send a constant code and ignore the selected index. Any
-            ' mode not listed, including 37, returns 0.
-            Case 6 To 10, 12 To 14, 24 To 26, 33 To 35, 44, 45, 56, 66, 75    'salinity, temperature, ph glass
+            ' mode not listed returns 0.
+            Case 6 To 10, 12 To 14, 24 To 26, 33 To 35, 37, 44, 45, 56, 66, 75    'salinity, temperature, ph glass
                 'and general sensors - no range should be shown
                 iMode = 10
             Case 11         'Ammonia
