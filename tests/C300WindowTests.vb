@@ -123,6 +123,9 @@ Public Class C300WindowTests
         TestUi.Answer(DialogResult.OK, dat)
         TestUi.Click(C(f, "saveFile"))
         Assert.True(TestUi.PumpUntil(Function() C(f, "fName").Text = "File Saved"))
+        IO.File.WriteAllBytes(dat, New Byte(99999) {})
+        TestUi.CallMethod(f, "SaveDatFile", dat)
+        Assert.True(New IO.FileInfo(dat).Length < 100000)
         Assert.True(IO.File.Exists(IO.Path.ChangeExtension(dat, "txt")))
         Assert.Contains("Analog Output Calibration Data", IO.File.ReadAllText(dat.Replace(".dat", "MeterCal.txt")))
         C(f, "name1").Text = "OTHER"

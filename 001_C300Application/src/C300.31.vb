@@ -21,7 +21,7 @@ Partial Public Class C300
 		Dim m_dataReader As System.IO.FileStream
 		Dim fileFormatter As System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
 		fileFormatter = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
-		m_dataReader = New System.IO.FileStream(fileName, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Write)
+		m_dataReader = New System.IO.FileStream(fileName, System.IO.FileMode.Create, System.IO.FileAccess.Write)
 
 		' The model number is written first because every later section and loop count depends on
 		' it.
