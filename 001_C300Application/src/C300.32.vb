@@ -8,6 +8,7 @@ Partial Public Class C300
 
         Dim i As Short
 		Dim format As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+		format.Binder = New M200.SettingsFileBinder()
 		bReadFileError = False
 
         Dim index As Byte

@@ -8,7 +8,7 @@ Partial Public Class M200
 	Inherits System.Windows.Forms.Form
 
     'only plain values are expected in a settings file
-    Private NotInheritable Class SettingsFileBinder
+    Friend NotInheritable Class SettingsFileBinder
         Inherits System.Runtime.Serialization.SerializationBinder
 
         ''' <summary>
