@@ -29,6 +29,8 @@ Partial Public Class C300
             ' Only these models have the diagnostic alarms; on any other model the controls are
             ' disabled and their stored values are not shown.
             If (iMeterModelNumber = 2) Or (iMeterModelNumber = 8) Or (iMeterModelNumber = 3) Or (iMeterModelNumber = 9) Or (iMeterModelNumber = 14) Or (iMeterModelNumber = 15) Then
+                rgalarmf.Enabled = True
+                rralarmf.Enabled = True
                 rgalarmf.SelectedIndex = iRgDiagFailure
                 rralarmf.SelectedIndex = iRrDiagFailure
             Else
