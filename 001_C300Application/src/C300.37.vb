@@ -394,6 +394,9 @@ Partial Public Class C300
                 myStreamCal.Close()
             Catch ex As Exception
                 MsgBox("Error writing to file")
+            Finally
+                If mystreamSetUp IsNot Nothing Then mystreamSetUp.Close()
+                If myStreamCal IsNot Nothing Then myStreamCal.Close()
             End Try
 
 
