@@ -10,6 +10,9 @@ Partial Public Class C300
 
     Friend Sub OnDeviceChange(ByVal m As System.Windows.Forms.Message)
 
+        If MyDeviceDetected Then
+            Shutdown()
+        End If
         FindTheHid()
         Dim t As Byte
         If MyDeviceDetected Then
@@ -432,7 +435,7 @@ Partial Public Class C300
                     OutputBuffer(0) = 0
 
 
-                    If UBound(OutputBuffer) > 1 Then
+                    If UBound(OutputBuffer) > 4 Then
                         OutputBuffer(3) = &H29
                         OutputBuffer(4) = &H2A
                         OutputBuffer(5) = &H2B
@@ -736,7 +739,6 @@ Partial Public Class C300
 
 
             Startup()
-            LoadSensorType()
 
 
             If MyDeviceDetected = True Then
@@ -909,6 +911,7 @@ Partial Public Class C300
 
             ' Runs whether or not a device was found, so the controls always match
             ' iMeterModelNumber.
+            LoadSensorType()
             DisableControlsAccordingToModelNumber()
 
 

@@ -11,6 +11,12 @@ Partial Public Class M200
     ''' </summary>
     Friend Sub OnDeviceChange(ByVal m As System.Windows.Forms.Message)
 
+        If MyDeviceDetected Then
+            CloseHandle(HIDHandle)
+            CloseHandle(ReadHandle)
+            CloseHandle(WriteHandle)
+            MyDeviceManagement.StopReceivingDeviceNotifications(DeviceNotificationHandle)
+        End If
         FindTheHid()
         Dim t As Byte
         If MyDeviceDetected Then
