@@ -391,7 +391,7 @@ Partial Public Class M200
             GetCommandString = "G1503"
             CorrectString = "G1503="
             byBWSendRetry = SendParameterNew()
-            byBWSendProgress = 24
+            byBWSendProgress = byBWSendProgress + 1
             BWSendMode.ReportProgress(byBWSendProgress)
         End If
 
@@ -452,7 +452,7 @@ Partial Public Class M200
 
             CommandText = "S1404=" & dSpValue(4).ToString(New System.Globalization.CultureInfo("en-US", False)) & unit(iSpUnit(4))
             GetCommandString = "G1404"
-            CorrectString = "G1404=" & sp5v.Text & unit(iSpUnit(4))
+            CorrectString = "G1404="
             byBWSendRetry = SendParameterNew()
             byBWSendProgress = byBWSendProgress + 1
             BWSendMode.ReportProgress(byBWSendProgress)
