@@ -148,7 +148,6 @@ Partial Public Class M200
                 If iRHyster(1) < 0 Or iRHyster(1) > 100 Then
                     Throw New Exception
                 End If
-                r2h.Text = iRHyster(1).ToString
             Catch ex As Exception
                 iRHyster(1) = 0
             End Try
@@ -749,7 +748,6 @@ Partial Public Class M200
             ' This query runs only when either channel has sensor selection 0. When it is skipped,
             ' iRgDiagFailure keeps whatever value it held before, and the progress count ends one
             ' step lower than when it runs.
-            rgalarmf.Enabled = True
             CommandText = "G4902"
             iRTN = GetParameterNew()
             PB = PB + 1
