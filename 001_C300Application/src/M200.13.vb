@@ -658,20 +658,26 @@ Partial Public Class M200
                 iPIDFirstAout = iPIDFirstRelay
             Catch ex As Exception
                 iPIDFirstRelay = 0
-                iPIDFirstRelay = 0
+                iPIDFirstAout = 0
             End Try
             Try
                 iPIDSecondRelay = Convert.ToByte(Mid(sLastString, 9, 1))
                 iPIDSecondAout = iPIDSecondRelay
             Catch ex As Exception
                 iPIDSecondRelay = 0
+                iPIDSecondAout = 0
             End Try
+        Else
+            iPIDMode = 0
+            iPIDFirstRelay = 0
+            iPIDFirstAout = 0
+            iPIDSecondRelay = 0
+            iPIDSecondAout = 0
         End If
 
         ' pid relay mode
         If iPIDMode = 0 Then
-            ' The relay mode is read only in mode 0. When G6000 fails, iPIDMode keeps its previous
-            ' value and still decides whether this read happens.
+            ' The relay mode is read only in mode 0.
             CommandText = "G6100"
             QuitCounter = GetParameterNew()
             counter = counter + CByte(1)
