@@ -81,6 +81,9 @@ Public Class M200WindowTests
             Next
         Next
         Assert.Equal(shown + 1, TestUi.DialogTexts.Count)
+        f.relaymode.SelectedIndex = 1
+        ClickAndWait(f, f.pidsend)
+        Assert.Equal("1", MeterStandIn.GetValue("6100"))
     End Sub
 
     <Fact>

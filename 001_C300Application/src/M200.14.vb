@@ -185,8 +185,8 @@ Partial Public Class M200
         iPIDSecondAout = secondaout.SelectedIndex
 
         '/////////////////////////////Save PID RelayMode Data from Control to Variable/////////////////////////////
-        If pidmode.SelectedIndex < 0 Then pidmode.SelectedIndex = 0
-        iPIDRelayMode = pidmode.SelectedIndex
+        If relaymode.SelectedIndex < 0 Then relaymode.SelectedIndex = 0
+        iPIDRelayMode = relaymode.SelectedIndex
 
         '/////////////////////////////Save PID Pulse Length Data from Control to Variable/////////////////////////////
         If pulselength.Text = "" Then pulselength.Text = "0"
@@ -377,7 +377,7 @@ Partial Public Class M200
         BWSendMode.ReportProgress(byteProgress)
         '////////////////////////////////////////////Send S6300 - PID Pulse Frequency///////////////////////////////////////////////
         CommandText = "S6300=" & Me.iPIDPulseFrequency.ToString("d3")
-        GetCommandString = "G6200"
+        GetCommandString = "G6300"
         CorrectString = "G6300="
         iReturnCode = SendParameterNew()
         '////////////////////////////////////////////Progress Bar Step///////////////////////////////////////////////
