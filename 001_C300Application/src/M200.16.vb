@@ -42,6 +42,7 @@ Partial Public Class M200
 				SensorType = chbsensortype.SelectedIndex
 			End If
 		Else
+			If chbsensortype.SelectedIndex = -1 Then Exit Sub
 			SensorType = chbsensortype.SelectedIndex
 		End If
 
