@@ -361,7 +361,7 @@ Partial Public Class M200
             Case 4, 5 'tds	
 
                 Return bPCTDSRangeToMeter(sender.SelectedIndex)
-            Case 6, 7, 8, 9, 10, 12, 13, 14, 24, 25, 26, 33, 35, 37, 45 ' salinity, ntu, tworadii, tss, flash, ammonia rage, ammonia ph volt, nitrate, hypochlorous acid, chlorine, phosphorus 1, manganese, silica,humidity
+            Case 6, 7, 8, 9, 10, 12, 13, 14, 24, 25, 26, 33, 35, 37, 44, 45 ' salinity, ntu, tworadii, tss, flash, ammonia rage, ammonia ph volt, nitrate, hypochlorous acid, chlorine, phosphorus 1, manganese, silica,humidity
                 ' Single-range modes ignore the selection and return a fixed meter range code.
                 Return 10
             Case 11 'turbidity
