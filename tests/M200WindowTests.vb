@@ -109,6 +109,9 @@ Public Class M200WindowTests
         TestUi.Answer(DialogResult.OK, file)
         TestUi.Click(f.saveFile)
         Assert.Equal("File Saved", f.fName.Text)
+        IO.File.WriteAllBytes(file, New Byte(99999) {})
+        TestUi.CallMethod(f, "SaveDatFile", file)
+        Assert.True(New FileInfo(file).Length < 100000)
         Assert.True(IO.File.Exists(Path.Combine(dir, "two.txt")) AndAlso IO.File.Exists(Path.Combine(dir, "twoMeterCal.txt")))
         f.line1sig.SelectedIndex = 0
         TestUi.Answer(DialogResult.OK, file)

@@ -92,6 +92,7 @@ Partial Public Class M200
             Case 3
                 range = bFlowRange(CInt(frange))
             Case 4
+                range = 3
             Case 5
                 range = bFlowRange(CInt(frange))
             Case 6
@@ -328,8 +329,8 @@ Partial Public Class M200
         Dim writer As System.IO.FileStream
         Dim formatter As New BinaryFormatter
 
-        ' OpenOrCreate writes over an existing file from its start.
-        writer = New System.IO.FileStream(fileName, FileMode.OpenOrCreate, FileAccess.Write)
+        ' Create replaces an existing file, so the saved data starts from an empty file.
+        writer = New System.IO.FileStream(fileName, FileMode.Create, FileAccess.Write)
 
         ' Each group is written straight after its Check call and reflects the fields as they
         ' stand after it, so keep each call above its group's writes.
