@@ -49,6 +49,7 @@ Public Class M200WindowTests
             Assert.Equal(2, f.line1sig.SelectedIndex)
             Assert.Equal(0, f.chasensortype.SelectedIndex)
             Assert.Equal(part = "52121556", f.chbsensortype.Enabled)
+            f.dchannel.SelectedIndex = 2
             Assert.Contains("G4F00", MeterStandIn.Commands())
             TestUi.CloseAll()
         Next

@@ -530,6 +530,8 @@ Partial Public Class M200
         ' This uses list positions from the earlier Display calls, so it must come after them. It
         ' can differ from the iSensorType test used when reading.
         If (iChaSensorSelected = 0 Or iChbSensorSelected = 0) Then
+            rgalarmf.Enabled = True
+            rralarmf.Enabled = True
             rgalarmf.SelectedIndex = iRgDiagFailure
             rralarmf.SelectedIndex = iRrDiagFailure
         Else
