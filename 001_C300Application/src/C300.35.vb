@@ -600,11 +600,8 @@ Partial Public Class C300
     Private Function FormatThisString(ByVal s As String) As String
         Dim s2 As String
 
-        s.Trim()
-        ' The total width passed to PadRight is 29 - s.Length, so a 4-character string comes back
-        ' 25 characters long. Strings of 15 or more characters come back unchanged, and strings
-        ' longer than 29 make PadRight throw ArgumentOutOfRangeException.
-        s2 = s.PadRight(29 - s.Length)
+        s = s.Trim()
+        s2 = s.PadRight(29)
         FormatThisString = s2
     End Function
 

@@ -435,8 +435,8 @@ Partial Public Class M200
       End If
    End Function
     Private Function FormatThisString(ByVal s As String) As String
-        s.Trim()
-        Dim temp As String = s.PadRight(29 - s.Length)
+        s = s.Trim()
+        Dim temp As String = s.PadRight(29)
         Return temp
     End Function
 
