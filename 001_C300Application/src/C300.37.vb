@@ -31,12 +31,14 @@ Partial Public Class C300
             sMeterCal = sMeterCal & "Channel A Sensor Part Number" & vbTab & vbTab & aPartNumber.Text & vbNewLine
             sMeterCal = sMeterCal & "Channel A Sensor Serial Number" & vbTab & vbTab & aSerialNumber.Text & vbNewLine
             sMeterCal = sMeterCal & "---------------------------------------------------------------------------------------------------------------------------" & vbNewLine & vbNewLine
-            sMeterCal = sMeterCal & "Channel B Sensor Information" & vbNewLine
-            sMeterCal = sMeterCal & "---------------------------------------------------------------------------------------------------------------------------" & vbNewLine
-            sMeterCal = sMeterCal & "Channel B Sensor Type" & vbTab & vbTab & vbTab & bSensorType.Text & vbNewLine
-            sMeterCal = sMeterCal & "Channel B Sensor Part Number" & vbTab & vbTab & bPartNumber.Text & vbNewLine
-            sMeterCal = sMeterCal & "Channel B Sensor Serial Number" & vbTab & vbTab & bSerialNumber.Text & vbNewLine
-            sMeterCal = sMeterCal & "---------------------------------------------------------------------------------------------------------------------------" & vbNewLine & vbNewLine
+            If iMeterModelNumber = 15 Then
+                sMeterCal = sMeterCal & "Channel B Sensor Information" & vbNewLine
+                sMeterCal = sMeterCal & "---------------------------------------------------------------------------------------------------------------------------" & vbNewLine
+                sMeterCal = sMeterCal & "Channel B Sensor Type" & vbTab & vbTab & vbTab & bSensorType.Text & vbNewLine
+                sMeterCal = sMeterCal & "Channel B Sensor Part Number" & vbTab & vbTab & bPartNumber.Text & vbNewLine
+                sMeterCal = sMeterCal & "Channel B Sensor Serial Number" & vbTab & vbTab & bSerialNumber.Text & vbNewLine
+                sMeterCal = sMeterCal & "---------------------------------------------------------------------------------------------------------------------------" & vbNewLine & vbNewLine
+            End If
             sMeterCal = sMeterCal & "Analog Output Calibration Data" & vbNewLine
             sMeterCal = sMeterCal & "---------------------------------------------------------------------------------------------------------------------------" & vbNewLine
             sMeterCal = sMeterCal & vbTab & vbTab & vbTab & "Slope" & vbTab & vbTab & vbTab & "Adder" & vbNewLine

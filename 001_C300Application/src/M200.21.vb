@@ -216,8 +216,9 @@ Partial Public Class M200
         End If
 
         ' The no-sensor notice for channel B appears only on a two-channel unit whose channel B
-        ' reports 5. Every other case takes the Else branch.
-        If b2ChannelM200 AndAlso iSensorConnected(1) = 5 Then 'no sensor connected 
+        ' reports 5. A single-channel unit prints no channel B section.
+        If Not b2ChannelM200 Then
+        ElseIf iSensorConnected(1) = 5 Then 'no sensor connected 
             sMeterCal = sMeterCal + "---------------------------------------------------------------------------------------------------------------------------" + vbCrLf
             sMeterCal = sMeterCal + "There is no sensor connected to the channel B" + vbCrLf
             sMeterCal = sMeterCal + "---------------------------------------------------------------------------------------------------------------------------" + vbCrLf & vbCrLf
