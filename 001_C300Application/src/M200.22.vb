@@ -85,6 +85,10 @@ Partial Public Class M200
 
         If filename IsNot Nothing Then
             Dim sRegisters As String
+            Dim fs1 As System.IO.FileStream = Nothing
+            Dim sWrite1 As System.IO.StreamWriter = Nothing
+            Dim fs2 As System.IO.FileStream = Nothing
+            Dim sWrite2 As System.IO.StreamWriter = Nothing
             Try
 
                 SaveDatFile(filename)
@@ -96,8 +100,8 @@ Partial Public Class M200
                 fileNameLabel.Text = filename.Substring(lPos + 1)
                 ToolTip1.SetToolTip(fileNameLabel, filename)
 
-                Dim fs1 As New System.IO.FileStream(filename1, IO.FileMode.Create)
-                Dim sWrite1 As New System.IO.StreamWriter(fs1)
+                fs1 = New System.IO.FileStream(filename1, IO.FileMode.Create)
+                sWrite1 = New System.IO.StreamWriter(fs1)
 
                 CreateSetupString()
                 ' The settings export is page 1 followed directly by page 2, with no separator
@@ -105,8 +109,8 @@ Partial Public Class M200
                 sRegisters = sMeterSetup + sMeterSetup_Page2
                 sWrite1.Write(sRegisters)
 
-                Dim fs2 As New System.IO.FileStream(filename2, IO.FileMode.Create)
-                Dim sWrite2 As New System.IO.StreamWriter(fs2)
+                fs2 = New System.IO.FileStream(filename2, IO.FileMode.Create)
+                sWrite2 = New System.IO.StreamWriter(fs2)
 
                 CreateMeterCalString()
                 sWrite2.Write(sMeterCal)
@@ -121,6 +125,11 @@ Partial Public Class M200
 
             Catch ex As Exception
                 MsgBox("Error writing to file")
+            Finally
+                If sWrite1 IsNot Nothing Then sWrite1.Close()
+                If fs1 IsNot Nothing Then fs1.Close()
+                If sWrite2 IsNot Nothing Then sWrite2.Close()
+                If fs2 IsNot Nothing Then fs2.Close()
             End Try
         Else
             MsgBox("Invalid filename")
