@@ -10,7 +10,8 @@ Partial Public Class C300
     ''' <summary>
     ''' Sends CommandText up to five times until a reply starts with "OK". Unless CorrectString is
     ''' just "OK", it then reads the value back through CheckParameterNew. Returns 0, or 1 after
-    ''' five replies that do not start with "OK", each followed by a 200 ms pause.
+    ''' five replies that do not start with "OK", each followed by a 200 ms pause, or after five
+    ''' read-backs that fail.
     ''' </summary>
     Private Function SendParameterNew() As Byte
         Dim i As Byte
@@ -30,6 +31,9 @@ Partial Public Class C300
                     ii = CheckParameterNew()
                     If ii = 1 Then
                         i = i + 1
+                        If i = 5 Then
+                            iResult = 1
+                        End If
                     Else
                         i = 5
                     End If

@@ -251,7 +251,8 @@ Partial Public Class M200
     ''' <summary>
     ''' Sends CommandText up to five times until a reply starts with "OK". Unless CorrectString is
     ''' just "OK", it then reads the value back through CheckParameterNew. Returns 0, or 1 after
-    ''' five replies that do not start with "OK", each followed by a 200 ms pause.
+    ''' five replies that do not start with "OK", each followed by a 200 ms pause, or after five
+    ''' read-backs that fail.
     ''' </summary>
     Private Function SendParameterNew() As Byte
         Dim i As Byte
@@ -271,6 +272,9 @@ Partial Public Class M200
                     ii = CheckParameterNew()
                     If ii = 1 Then
                         i = i + 1
+                        If i = 5 Then
+                            iResult = 1
+                        End If
                     Else
                         i = 5
                     End If
@@ -687,6 +691,7 @@ Partial Public Class M200
                 NewProgressBar.Maximum = 60
                 NewProgressBar.Value = 0
                 BWID = 26
+                bLoadingAndSending = True
                 ' RunWorkerAsync may be called here because IsBusy is already false when
                 ' RunWorkerCompleted is raised. A finished hold or PID get always goes on to read
                 ' the calibration data as job 26, whether or not a full get is running.
@@ -702,6 +707,7 @@ Partial Public Class M200
                 NewProgressBar.Maximum = 60
                 NewProgressBar.Value = 0
                 BWID = 26
+                bLoadingAndSending = True
                 BWSendMode.RunWorkerAsync()
                 StatusBarPanel1.Text = "Get Calibration Setup"
 
@@ -718,9 +724,9 @@ Partial Public Class M200
         End Select
 
 
-        ' Runs after every job outside a full chain and resets the busy flag, status text and
-        ' progress bar.
-        If getOrsendALL = False Then
+        ' Runs after every job outside a full chain, unless a further job was just started, and
+        ' resets the busy flag, status text and progress bar.
+        If getOrsendALL = False AndAlso Not BWSendMode.IsBusy Then
             bLoadingAndSending = False
             StatusBarPanel1.Text = ""
             System.Threading.Thread.Sleep(30)
