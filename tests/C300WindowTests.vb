@@ -180,7 +180,7 @@ Public Class C300WindowTests
         TestUi.Click(C(f, "datalogbutton"))
         Assert.True(TestUi.PumpUntil(Function() TestUi.Unanswered = 0))
         Assert.Equal("Interval error", TestUi.DialogTexts.Last())
-        TestUi.Click(C(f, "datalogbutton"))
+        Assert.Equal("Datalog", C(f, "datalogbutton").Text)
         C(f, "interval").Text = "1"
         TestUi.Click(C(f, "datalogbutton"))
         Assert.True(TestUi.PumpUntil(Function() C(f, "datasaved").Text = "2", 15000))

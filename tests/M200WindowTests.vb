@@ -176,7 +176,7 @@ Public Class M200WindowTests
         TestUi.Answer(DialogResult.OK)
         TestUi.Click(f.datalogbutton)
         Assert.Contains("Interval error", TestUi.DialogTexts)
-        TestUi.Click(f.datalogbutton)
+        Assert.Equal("Datalog", f.datalogbutton.Text)
         f.interval.Text = "1"
         TestUi.Click(f.datalogbutton)
         Assert.True(TestUi.PumpUntil(Function() f.datasaved.Text = "2"))

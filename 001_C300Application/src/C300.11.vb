@@ -954,6 +954,9 @@ Partial Public Class C300
                     datalogtimer.Interval = iControlProtocol * 1000
 
                 Catch e1 As Exception ' datalog exception for data
+                    datalogbutton.Text = "Datalog"
+                    cbDatalogFlag = False
+                    datalogbutton.BackColor = SystemColors.ActiveBorder
                     MsgBox("Interval error")
                     Exit Sub
                 End Try

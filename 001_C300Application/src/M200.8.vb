@@ -105,6 +105,7 @@ Partial Public Class M200
 
         Catch ex As Exception
             HandleException(Name, ex)
+            SendButton.Enabled = True
         End Try
 
     End Sub
@@ -158,6 +159,9 @@ Partial Public Class M200
                     Dim TempInt As Integer = CInt(interval.Text)
                     datalogtimer.Interval = TempInt * 1000
                 Catch exp As Exception
+                    datalogbutton.Text = "Datalog"
+                    cbDatalogFlag = False
+                    datalogbutton.BackColor = SystemColors.ActiveBorder
                     MsgBox("Interval error")
                     Exit Sub
                 End Try
@@ -205,75 +209,85 @@ Partial Public Class M200
 
         ' AppendFlag is True when the file already exists or a header has been written, so headers
         ' are written only once per file.
-        If AppendFlag = True Then
-            Try
-                fs = New FileStream(fileName, FileMode.Append)
-                binwrite = New BinaryWriter(fs)
-            Catch e1 As Exception
-                cbDatalogFlag = False
-                UseString = ""
-                WriteString = ""
-                InBuff = ""
+        Try
+            If AppendFlag = True Then
+                Try
+                    fs = New FileStream(fileName, FileMode.Append)
+                    binwrite = New BinaryWriter(fs)
+                Catch e1 As Exception
+                    cbDatalogFlag = False
+                    UseString = ""
+                    WriteString = ""
+                    InBuff = ""
 
-                MsgBox("File output error.  Is file open in another program?")
-                Exit Sub
-            End Try
-        Else
-            fs = New FileStream(fileName, FileMode.Create)
-            binwrite = New BinaryWriter(fs)
-
-            Dim tmpS As String
-            tmpS = "Quadalor 200CR Data Collection" & vbNewLine
-
-            ' Each character becomes one byte: codes 0 to 255 are kept, anything higher is written
-            ' as 63 ("?"). For example "µ" (181) is kept as byte B5, "Ω" (937) becomes "?".
-            For iwScrap = 1 To Len(tmpS)
-                newchar = CChar(Mid(tmpS, iwScrap, 1))
-                newbytes = Convert.ToInt32(newchar)
-                If newbytes >= 0 And newbytes <= 255 Then
-                    bbb = CType(newbytes, Byte)
-                Else
-                    bbb = CType(63, Byte)
-                End If
-                binwrite.Write(bbb)
-            Next
-
-            tmpS = "Date, Time, AP Value, AP Units,"
-            tmpS = tmpS & "As Value, AsUnits, BP Value, BP Units,"
-            tmpS = tmpS & "Bs Value, BS Units" & vbNewLine
-
-            For iwScrap = 1 To Len(tmpS)
-                newchar = CChar(Mid(tmpS, iwScrap, 1))
-                newbytes = Convert.ToInt32(newchar)
-                If newbytes >= 0 And newbytes <= 255 Then
-                    bbb = CType(newbytes, Byte)
-                Else
-                    bbb = CType(63, Byte)
-                End If
-                binwrite.Write(bbb)
-            Next
-            ' Later writes must append, or FileMode.Create would truncate the file and its header.
-            AppendFlag = True
-        End If
-
-        ' The comment is wrapped in line breaks so it stands on its own lines between data
-        ' records.
-        Dim stmp As String = vbNewLine & comments.Text & vbNewLine
-
-        For iwScrap = 1 To Len(stmp)
-            newchar = CChar(Mid(stmp, iwScrap, 1))
-            newbytes = Convert.ToInt32(newchar)
-            If newbytes >= 0 And newbytes <= 255 Then
-                bbb = CType(newbytes, Byte)
+                    MsgBox("File output error.  Is file open in another program?")
+                    Exit Sub
+                End Try
             Else
-                bbb = CType(63, Byte)
-            End If
-            binwrite.Write(bbb)
-        Next
-        comments.Text = ""
+                Try
+                    fs = New FileStream(fileName, FileMode.Create)
+                    binwrite = New BinaryWriter(fs)
+                Catch e1 As Exception
+                    MsgBox("File output error.  Is file open in another program?")
+                    Exit Sub
+                End Try
 
-        binwrite.Close()
-        fs.Close()
+                Dim tmpS As String
+                tmpS = "Quadalor 200CR Data Collection" & vbNewLine
+
+                ' Each character becomes one byte: codes 0 to 255 are kept, anything higher is written
+                ' as 63 ("?"). For example "µ" (181) is kept as byte B5, "Ω" (937) becomes "?".
+                For iwScrap = 1 To Len(tmpS)
+                    newchar = CChar(Mid(tmpS, iwScrap, 1))
+                    newbytes = Convert.ToInt32(newchar)
+                    If newbytes >= 0 And newbytes <= 255 Then
+                        bbb = CType(newbytes, Byte)
+                    Else
+                        bbb = CType(63, Byte)
+                    End If
+                    binwrite.Write(bbb)
+                Next
+
+                tmpS = "Date, Time, AP Value, AP Units,"
+                tmpS = tmpS & "As Value, AsUnits, BP Value, BP Units,"
+                tmpS = tmpS & "Bs Value, BS Units" & vbNewLine
+
+                For iwScrap = 1 To Len(tmpS)
+                    newchar = CChar(Mid(tmpS, iwScrap, 1))
+                    newbytes = Convert.ToInt32(newchar)
+                    If newbytes >= 0 And newbytes <= 255 Then
+                        bbb = CType(newbytes, Byte)
+                    Else
+                        bbb = CType(63, Byte)
+                    End If
+                    binwrite.Write(bbb)
+                Next
+                ' Later writes must append, or FileMode.Create would truncate the file and its header.
+                AppendFlag = True
+            End If
+
+            ' The comment is wrapped in line breaks so it stands on its own lines between data
+            ' records.
+            Dim stmp As String = vbNewLine & comments.Text & vbNewLine
+
+            For iwScrap = 1 To Len(stmp)
+                newchar = CChar(Mid(stmp, iwScrap, 1))
+                newbytes = Convert.ToInt32(newchar)
+                If newbytes >= 0 And newbytes <= 255 Then
+                    bbb = CType(newbytes, Byte)
+                Else
+                    bbb = CType(63, Byte)
+                End If
+                binwrite.Write(bbb)
+            Next
+            comments.Text = ""
+
+            binwrite.Close()
+            fs.Close()
+        Finally
+            If binwrite IsNot Nothing Then binwrite.Close()
+            If fs IsNot Nothing Then fs.Close()
+        End Try
 
 
     End Sub
@@ -396,8 +410,7 @@ Partial Public Class M200
                 datasaved.BackColor = Color.FromArgb(192, 255, 192)
                 WriteString = sCommandResponse
 
-                ' The Append branch catches open errors and switches logging off; the Create
-                ' branch relies on the caller for that.
+                ' An open error switches logging off.
                 If AppendFlag = True Then
                     Try
                         fs = New FileStream(fileName, FileMode.Append)
@@ -412,8 +425,18 @@ Partial Public Class M200
                         Exit Sub
                     End Try
                 Else
-                    fs = New FileStream(fileName, FileMode.Create)
-                    binwrite = New BinaryWriter(fs)
+                    Try
+                        fs = New FileStream(fileName, FileMode.Create)
+                        binwrite = New BinaryWriter(fs)
+                    Catch e1 As Exception
+                        cbDatalogFlag = False
+                        sLastString = ""
+                        MsgBox("File output error.  Is file open in another program?")
+                        datalogbutton.Text = "Datalog"
+                        datalogbutton.BackColor = SystemColors.ActiveBorder
+                        datasaved.BackColor = SystemColors.ActiveBorder
+                        Exit Sub
+                    End Try
 
                     Dim tmpS As String
                     tmpS = Me.Text & vbNewLine
