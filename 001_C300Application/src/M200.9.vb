@@ -15,16 +15,14 @@ Partial Public Class M200
         Dim tempdouble As Double
 
         ' Suffixes are tested in this order, and the first one found anywhere in the string
-        ' decides the scale.
+        ' decides the scale, except that M gives way to PPM.
         loc = InStr(tempstring, "K")
         If (loc <> 0) Then
             ' Only the first six characters are parsed, so the number must end within them.
             ' "12.345 K" keeps "12.345" and gives 12345.
             tempstring = Mid(tempstring, 1, 6)
             Try
-                ' No format provider is given here, so the machine's current culture decides the
-                ' decimal separator. ConvertStringToDouble always uses en-US instead.
-                tempdouble = Convert.ToDouble(tempstring) * 1000
+                tempdouble = Convert.ToDouble(tempstring, New CultureInfo("en-US", False)) * 1000
             Catch ex As Exception
                 tempdouble = 0
                 badDataFlag = True
@@ -33,10 +31,10 @@ Partial Public Class M200
             Exit Function
         End If
         loc = InStr(tempstring, "M")
-        If (loc <> 0) Then
+        If (loc <> 0) AndAlso InStr(tempstring, "PPM") = 0 Then
             tempstring = Mid(tempstring, 1, 6)
             Try
-                tempdouble = Convert.ToDouble(tempstring) * MEGA
+                tempdouble = Convert.ToDouble(tempstring, New CultureInfo("en-US", False)) * MEGA
             Catch ex As Exception
                 tempdouble = 0
                 badDataFlag = True
@@ -48,7 +46,7 @@ Partial Public Class M200
         If (loc <> 0) Then
             tempstring = Mid(tempstring, 1, 6)
             Try
-                tempdouble = Convert.ToDouble(tempstring) * MICRO
+                tempdouble = Convert.ToDouble(tempstring, New CultureInfo("en-US", False)) * MICRO
             Catch ex As Exception
                 tempdouble = 0
                 badDataFlag = True
@@ -60,7 +58,7 @@ Partial Public Class M200
         If (loc <> 0) Then
             tempstring = Mid(tempstring, 1, 6)
             Try
-                tempdouble = Convert.ToDouble(tempstring) * 0.001
+                tempdouble = Convert.ToDouble(tempstring, New CultureInfo("en-US", False)) * 0.001
             Catch ex As Exception
                 tempdouble = 0
                 badDataFlag = True
@@ -74,7 +72,7 @@ Partial Public Class M200
         If (loc <> 0) Then
             tempstring = Mid(tempstring, 1, 6)
             Try
-                tempdouble = Convert.ToDouble(tempstring) * 1000
+                tempdouble = Convert.ToDouble(tempstring, New CultureInfo("en-US", False)) * 0.001
             Catch ex As Exception
                 tempdouble = 0
                 badDataFlag = True
@@ -88,7 +86,7 @@ Partial Public Class M200
         If (loc <> 0) Then
             tempstring = Mid(tempstring, 1, 6)
             Try
-                tempdouble = Convert.ToDouble(tempstring)
+                tempdouble = Convert.ToDouble(tempstring, New CultureInfo("en-US", False))
             Catch ex As Exception
                 tempdouble = 0
                 badDataFlag = True
@@ -102,7 +100,7 @@ Partial Public Class M200
         If (loc <> 0) Then
             tempstring = Mid(tempstring, 1, 6)
             Try
-                tempdouble = Convert.ToDouble(tempstring) * 0.001
+                tempdouble = Convert.ToDouble(tempstring, New CultureInfo("en-US", False)) * 0.001
             Catch ex As Exception
                 tempdouble = 0
                 badDataFlag = True
@@ -114,7 +112,7 @@ Partial Public Class M200
         'nothing matching
         tempstring = Mid(tempstring, 1, 6)
         Try
-            tempdouble = Convert.ToDouble(tempstring)
+            tempdouble = Convert.ToDouble(tempstring, New CultureInfo("en-US", False))
         Catch ex As Exception
             tempdouble = 0
             badDataFlag = True
@@ -790,7 +788,7 @@ Partial Public Class M200
 
             CommandText = "S0601=" + dCellMultiplier(1).ToString("f4", New System.Globalization.CultureInfo("en-US", False))
             GetCommandString = "G0601"
-            CorrectString = "G0601=" + bcellm.Text
+            CorrectString = "G0601="
             temp = SendParameterNew()
             CNT = CNT + 1
             BWSendMode.ReportProgress(CNT)
