@@ -32,6 +32,9 @@ Public Class StartTests
         TestUi.CloseAll()
         Dim chooser = Assert.IsType(Of SelectMeter)(StartWith(Nothing))
         chooser.M200Button.Checked = True
+        chooser.ComboM200.SelectedIndex = -1
+        TestUi.Click(chooser.ButtonOK)
+        Assert.False(chooser.IsDisposed)
         chooser.ComboM200.SelectedIndex = 1
         TestUi.Click(chooser.ButtonOK)
         Dim m200 = TestUi.Find(Of M200)()

@@ -44,6 +44,9 @@ Public Class SelectMeter
     End Sub
 
     Private Sub ButtonOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOK.Click
+        If (M200Button.Checked = True AndAlso ComboM200.SelectedIndex < 0) OrElse (M200Button.Checked = False AndAlso ComboM300.SelectedIndex < 0) Then
+            Exit Sub
+        End If
         ' Must be set before Me.Close, or FormClosing sees 0 and exits the application instead of
         ' opening the chosen window.
         butOKClicked = 1
