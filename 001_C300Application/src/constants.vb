@@ -209,6 +209,7 @@ NotInheritable Class Debugging
         ' and 0 when no message text is found. A source of 0 is ignored with
         ' FORMAT_MESSAGE_FROM_SYSTEM, and language 0 lets the system choose.
         messageSize = FormatMessage(FORMAT_MESSAGE_FROM_SYSTEM, 0, lastDLLError, 0, resBuffer, 128, 0)
+        resBuffer = resBuffer.Substring(0, messageSize)
         ' System messages end in CR LF. With a result of 30, characters 28 and 29 are removed. A
         ' result of 2 or less leaves the buffer unchanged.
         If (messageSize > 2) Then
