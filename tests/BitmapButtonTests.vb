@@ -22,7 +22,10 @@ Public Class BitmapButtonTests
             btn.hoverImageValue = Solid(Color.Lime)
             btn.PressedImageValue = Solid(Color.Blue)
             btn.Size = New Size(112, 56)
+            Dim painted = 0
+            AddHandler btn.Paint, Sub() painted += 1
             Assert.Equal(Color.Red.ToArgb(), Render(btn).GetPixel(5, 5).ToArgb())
+            Assert.True(painted > 0)
             TestUi.Raise(btn, "OnMouseEnter", EventArgs.Empty)
             Assert.Equal(Color.Lime.ToArgb(), Render(btn).GetPixel(5, 5).ToArgb())
             btn.Text = "W"

@@ -99,8 +99,8 @@ Public Class BitmapButton
                 If Me.pressedImg IsNot Nothing Then
                     e.Graphics.DrawImage(Me.pressedImg, 0, 0, Me.Width, Me.Height)
                 End If
-                MyBase.OnPaint(e)
         End Select
+        MyBase.OnPaint(e)
 
         ' Paint text
         If Me.Text.Length > 0 Then ' Draw only if has text
@@ -108,7 +108,9 @@ Public Class BitmapButton
             ' Centring example: a 40 x 14 caption in the default 112 x 56 control is drawn at (36,
             ' 21). A caption wider than the control gets a negative x and is clipped on both
             ' sides.
-            e.Graphics.DrawString(Me.Text, Me.Font, New SolidBrush(Me.ForeColor), ((Me.ClientSize.Width - size.Width) / 2.0F), ((Me.ClientSize.Height - size.Height) / 2.0F))
+            Using textBrush As New SolidBrush(Me.ForeColor)
+                e.Graphics.DrawString(Me.Text, Me.Font, textBrush, ((Me.ClientSize.Width - size.Width) / 2.0F), ((Me.ClientSize.Height - size.Height) / 2.0F))
+            End Using
         End If
     End Sub
 
