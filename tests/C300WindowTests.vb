@@ -2,8 +2,8 @@ Imports C300_Application
 
 ''' <summary>
 ''' The C300 window against the stand-in meter: opening, the get/send-all chains, each section,
-''' files, closing (issue 8) and live data, datalog, commands, messages, service, printing, device
-''' changes and flow reset (issue 9).
+''' files, closing and live data, datalog, commands, messages, service, printing, device changes
+''' and flow reset.
 ''' </summary>
 Public Class C300WindowTests
     Implements IDisposable

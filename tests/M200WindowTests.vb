@@ -36,8 +36,6 @@ Public Class M200WindowTests
         Return MeterStandIn.Commands().Skip(n).ToArray()
     End Function
 
-    ' Issue 10
-
     <Fact>
     Public Sub OpensOnOneAndTwoChannelMetersAndGetAllFillsTheForm()
         MeterStandIn.SetValue("4F00", "2")
@@ -149,8 +147,6 @@ Public Class M200WindowTests
         TestUi.Click(f.exitbutton)
         Assert.True(TestUi.PumpUntil(Function() f.IsDisposed))
     End Sub
-
-    ' Issue 11
 
     <Fact>
     Public Sub TheMeasurementsTabShowsTheMetersDataRefreshedByTheTimer()
