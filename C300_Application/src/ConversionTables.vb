@@ -22,7 +22,7 @@ Module ConversionTables
     Public O2VMODES() As Byte = New Byte() {12, 13, 16, 19, 21, 24, 37, 45}
     Public O3MODES() As Byte = New Byte() {12, 13, 27, 28, 69, 45}
     Public AUTOMODES() As Byte = New Byte() {0, 1, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13, 14, 15, 18, 20, 23, 26, 33, 37, 45}
-    ' M200's own lists (M200.16.vb): ORP is code 34, as its range handlers read it.
+    ' M200's own lists (M200.MeasurementModeLists.vb): ORP is code 34, as its range handlers read it.
     Public M200ORPMODES() As Byte = New Byte() {34, 45}
     Public M200AUTOMODES() As Byte = New Byte() {0, 1, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13, 14, 15, 18, 20, 23, 26, 33, 34, 37, 34, 45}
     ' a/c, a-c, a+c, None: 29 + index, as the mode handlers compute it.

@@ -3,7 +3,7 @@ Partial Public Class M200
 
     ''' <summary>
     ''' Gives the conversion and unit tables their data (ConversionTables.vb), in the item order of
-    ''' M200's mode lists (M200.16.vb) and range lists, and the per-output tables their slots: mode
+    ''' M200's mode lists (M200.MeasurementModeLists.vb) and range lists, and the per-output tables their slots: mode
     ''' tables take a meter mode code 0 to 75, range tables a meter range code 0 to 11.
     ''' </summary>
     Private Sub FillConversionTables()

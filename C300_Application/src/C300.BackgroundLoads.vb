@@ -184,7 +184,7 @@ Partial Public Class C300
         z = GetParameterNew()
         n += 1 : BWSendMode.ReportProgress(n)
         If z = 0 Then
-            ' ';' is sensor type 11 and '=' is 13 (C300.10.vb), any other type is one digit 0 to 12.
+            ' ';' is sensor type 11 and '=' is 13 (C300.LoadChannelSetup.vb), any other type is one digit 0 to 12.
             If Mid(sLastString, 7, 1) = ";" Then
                 iSensorType(0) = 11
             ElseIf Mid(sLastString, 7, 1) = "=" Then
@@ -206,7 +206,7 @@ Partial Public Class C300
             z = GetParameterNew()
             n += 1 : BWSendMode.ReportProgress(n)
             If z = 0 Then
-                ' ';' is sensor type 11 and '=' is 13 (C300.10.vb), any other type is one digit 0 to 12.
+                ' ';' is sensor type 11 and '=' is 13 (C300.LoadChannelSetup.vb), any other type is one digit 0 to 12.
                 If Mid(sLastString, 7, 1) = ";" Then
                     iSensorType(1) = 11
                 ElseIf Mid(sLastString, 7, 1) = "=" Then
@@ -279,7 +279,7 @@ Partial Public Class C300
                 iMeasurementOnChannel(3) = 0
             End If
         Else
-            ' A one-channel model measures on channel A only (C300.8.vb sets the selectors to 0).
+            ' A one-channel model measures on channel A only (C300.DeviceAndStartup.vb sets the selectors to 0).
             iMeasurementOnChannel(0) = 0
             iMeasurementOnChannel(1) = 0
             iMeasurementOnChannel(2) = 0
