@@ -398,7 +398,7 @@ Partial Public Class C300
         If bLoadingAndSending = True Then Exit Sub
         bLoadingAndSending = True
 
-        channel_send.BackColor = Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        channel_send.BackColor = Color.FromArgb(192, 255, 192)
         ' Repaints the form so the green button shows before validation and the transfer begin.
         Me.Update()
         ' Runs on the UI thread before the worker starts. It fills the arrays that
@@ -428,7 +428,7 @@ Partial Public Class C300
         If MyDeviceDetected = False Then Exit Sub
 
         If bLoadingAndSending = True Then Exit Sub
-        channel_get.BackColor = Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        channel_get.BackColor = Color.FromArgb(192, 255, 192)
         bLoadingAndSending = True
 
         ClearChannelControl()

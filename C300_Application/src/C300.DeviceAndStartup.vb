@@ -40,7 +40,7 @@ Partial Public Class C300
             If bIsM300 AndAlso iMeterModelNumberTemp = iMeterModelNumber Then
                 label_hello.Text = sLastString
                 ' Restores the normal background after a previous mismatch turned it red.
-                partnumber.BackColor = Color.FromArgb(CType(CType(231, Byte), Integer), CType(CType(231, Byte), Integer), CType(CType(255, Byte), Integer))
+                partnumber.BackColor = Color.FromArgb(231, 231, 255)
                 partnumber.Text = PARTNUMBERTEXT(iM300PartNumberIndex)
                 ' Mid is 1-based. The version is characters 14 to 21 and the serial number is
                 ' characters 26 to 37. A shorter reply yields a shorter or empty string rather
@@ -58,7 +58,7 @@ Partial Public Class C300
                 partnumber.Text = "Different Model Transmitter is connected"
             End If
         Else
-            partnumber.BackColor = Color.FromArgb(CType(CType(231, Byte), Integer), CType(CType(231, Byte), Integer), CType(CType(255, Byte), Integer))
+            partnumber.BackColor = Color.FromArgb(231, 231, 255)
             partnumber.Text = ""
             version.Text = ""
             serialnumber.Text = ""

@@ -284,7 +284,7 @@ ByVal e As System.EventArgs) Handles dmode.SelectedIndexChanged
         ' since BackgroundWorker throws if it is already busy.
         If MyDeviceDetected = False OrElse bLoadingAndSending = True Then Exit Sub
         bLoadingAndSending = True
-        fchannelsend.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        fchannelsend.BackColor = System.Drawing.Color.FromArgb(192, 255, 192)
         ' Repaints the button colour before the synchronous validation below runs.
         Me.Update()
         ' Runs on the UI thread before the worker starts, so the per-channel arrays are filled
@@ -304,7 +304,7 @@ ByVal e As System.EventArgs) Handles dmode.SelectedIndexChanged
 
     Private Sub fchannelget_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fchannelget.Click
         If MyDeviceDetected = False OrElse bLoadingAndSending = True Then Exit Sub
-        fchannelget.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        fchannelget.BackColor = System.Drawing.Color.FromArgb(192, 255, 192)
 
         bLoadingAndSending = True
         ClearFlowChannelControl()

@@ -94,7 +94,7 @@ Partial Public Class C300
             Case 6
                 Return CInt(bFlowRange(frange))
             Case 7
-                Return CInt(0)
+                Return 0
             Case 8
                 Return 0
             Case 9
@@ -114,15 +114,15 @@ Partial Public Class C300
         ' is.
         Select Case fmode
             Case 0
-                Return CInt(3)
+                Return 3
             Case 1
                 Return CInt(bFlowRange(frange))
             Case 2
-                Return CInt(3)
+                Return 3
             Case 3
                 Return CInt(bFlowRange(frange))
             Case 4
-                Return CInt(3)
+                Return 3
             Case 5
                 Return CInt(bFlowRange(frange))
             Case 6
@@ -130,11 +130,11 @@ Partial Public Class C300
             ' Mode 10 shares code 3 with mode 7, matching the single units entry LoadRangeOptions
             ' gives both.
             Case 7, 10
-                Return CInt(3)
+                Return 3
             Case 8
-                Return CInt(3)
+                Return 3
             Case 9
-                Return CInt(4)
+                Return 4
         End Select
         ' Any mode outside 0 to 10 gives 0.
         Return 0
@@ -151,7 +151,7 @@ Partial Public Class C300
 
         bLoadingAndSending = True
         ' Light green (192, 255, 192) marks the button whose job is running.
-        fmoderangesend.BackColor = Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        fmoderangesend.BackColor = Color.FromArgb(192, 255, 192)
 
         ' Copies the form into the arrays here, on the UI thread. The worker reads only the
         ' arrays, because Windows Forms controls must not be touched from another thread.
@@ -182,7 +182,7 @@ Partial Public Class C300
         If MyDeviceDetected = False Then Exit Sub
         If bLoadingAndSending = True Then Exit Sub
 
-        fmoderangeget.BackColor = Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        fmoderangeget.BackColor = Color.FromArgb(192, 255, 192)
         bLoadingAndSending = True
 
 

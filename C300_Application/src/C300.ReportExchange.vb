@@ -939,7 +939,7 @@ Partial Public Class C300
             End If
 
             datalogbutton.Text = "Datalog On"
-            datalogbutton.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+            datalogbutton.BackColor = System.Drawing.Color.FromArgb(192, 255, 192)
             cbDatalogFlag = True
             ' The saved-row count restarts at 0 for each logging run.
             iDataSaved = 0

@@ -40,7 +40,7 @@ Partial Public Class M200
             If bIsM200 AndAlso iMeterModelNumberTemp = iMeterModelNumber Then
                 label_hello.Text = sLastString
                 ' Restores the normal background after a previous mismatch turned it red.
-                partnumber.BackColor = Color.FromArgb(CType(CType(231, Byte), Integer), CType(CType(231, Byte), Integer), CType(CType(255, Byte), Integer))
+                partnumber.BackColor = Color.FromArgb(231, 231, 255)
                 partnumber.Text = PARTNUMBERTEXTM200(iM300PartNumberIndex)
                 ' Mid is 1-based: the version is characters 14 to 21, the serial number 26 to 37.
                 version.Text = Mid(sLastString, 14, 8)
@@ -56,7 +56,7 @@ Partial Public Class M200
                 partnumber.Text = "Different Model Transmitter is connected"
             End If
         Else
-            partnumber.BackColor = Color.FromArgb(CType(CType(231, Byte), Integer), CType(CType(231, Byte), Integer), CType(CType(255, Byte), Integer))
+            partnumber.BackColor = Color.FromArgb(231, 231, 255)
             partnumber.Text = ""
             version.Text = ""
             serialnumber.Text = ""
