@@ -356,7 +356,7 @@ Partial Public Class C300
         Try
             ' Every message, handled or not, is passed on to the base form below so normal window
             ' behaviour continues.
-            If m.Msg = &H219 Then ' WM_DEVICECHANGE
+            If m.Msg = WM_DEVICECHANGE Then
                 ' WParam contains the device event type
                 ' LParam contains the device attributes
                 OnDeviceChange(m)
@@ -929,10 +929,10 @@ Partial Public Class C300
         If (cbDatalogFlag = False) Then ' datalog starts
 
             ' A fileName of Nothing also equals "" in VB, so an unset name opens the file dialog
-            ' first. A result of 2 (Cancel) means no file was chosen, and logging does not start.
+            ' first. A result of Cancel means no file was chosen, and logging does not start.
             If (fileName = "") Then    ' datalog vars are global
                 cbSaveComments_Click(cbSaveComments, New System.EventArgs) ' if no filename then get open dialog box
-                If (result = 2) Then
+                If (result = DialogResult.Cancel) Then
                     MsgBox("Datalog cannot start without a file for saving data")
                     Exit Sub
                 End If
@@ -993,7 +993,7 @@ Partial Public Class C300
 
         If (fileName = "") Then    ' datalog vars are global
             cbSaveComments_Click(cbSaveComments, New System.EventArgs) ' if no filename then get open dialog box
-            If (result = 2) Then
+            If (result = DialogResult.Cancel) Then
                 MsgBox("Datalog cannot start without a file for saving data")
                 Exit Sub
             End If
