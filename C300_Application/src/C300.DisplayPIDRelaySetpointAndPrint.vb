@@ -598,11 +598,7 @@ Partial Public Class C300
 
     End Function
     Private Function FormatThisString(ByVal s As String) As String
-        Dim s2 As String
-
-        s = s.Trim()
-        s2 = s.PadRight(29)
-        FormatThisString = s2
+        Return s.Trim().PadRight(29)
     End Function
 
 End Class

@@ -435,9 +435,7 @@ Partial Public Class M200
       End If
    End Function
     Private Function FormatThisString(ByVal s As String) As String
-        s = s.Trim()
-        Dim temp As String = s.PadRight(29)
-        Return temp
+        Return s.Trim().PadRight(29)
     End Function
 
 End Class
