@@ -61,7 +61,7 @@ Partial Public Class C300
 
     End Sub
     Private Sub DisplayTexBoxWarning(ByRef tbox As System.Windows.Forms.TextBox, ByVal sMessage As String)
-        Dim sgnal, iReply As Integer
+        Dim iLength, iReply As Integer
 
         iReply = MsgBox(sMessage)
 
@@ -69,9 +69,9 @@ Partial Public Class C300
 
             ' Drops the last character, on the assumption that the last keystroke was the bad one.
             ' Changing the text raises TextChanged again, so what is left gets checked again.
-            sgnal = Len(tbox.Text)
-            If sgnal > 0 Then
-                tbox.Select(sgnal - 1, 1)
+            iLength = Len(tbox.Text)
+            If iLength > 0 Then
+                tbox.Select(iLength - 1, 1)
                 tbox.SelectedText = ""
             End If
             tbox.Select()
@@ -85,7 +85,7 @@ Partial Public Class C300
     Private Sub Dataloging()
 
         Dim dbyte As Byte
-        Dim startTime As Integer
+        Dim iChar As Integer
         Dim dchar As Char
         Dim dasc As Integer
         Dim OutStream As System.IO.FileStream
@@ -153,8 +153,8 @@ Partial Public Class C300
                 ' The header is written only when the file is created: the form title, a title
                 ' line and the column names.
                 stemp = Text + vbCrLf
-                For startTime = 1 To Len(stemp)
-                    dchar = Mid(stemp, startTime, 1)
+                For iChar = 1 To Len(stemp)
+                    dchar = Mid(stemp, iChar, 1)
                     dasc = Convert.ToInt32(dchar)
                     ' One byte per character. Code points from 0 to 255 are written as they are
                     ' and anything higher becomes '?', so the file never holds multi-byte
@@ -165,11 +165,11 @@ Partial Public Class C300
                         dbyte = 63                          'this is a '?'
                     End If
                     BW.Write(dbyte)
-                Next startTime
+                Next iChar
 
                 stemp = "M300 Data Collection" + vbCrLf
-                For startTime = 1 To Len(stemp)
-                    dchar = Mid(stemp, startTime, 1)
+                For iChar = 1 To Len(stemp)
+                    dchar = Mid(stemp, iChar, 1)
                     dasc = Convert.ToInt32(dchar)
                     If dasc >= 0 And dasc <= 255 Then
                         dbyte = dasc
@@ -177,12 +177,12 @@ Partial Public Class C300
                         dbyte = 63                          'this is a '?'
                     End If
                     BW.Write(dbyte)
-                Next startTime
+                Next iChar
                 stemp = "Date, Time, a Value, a Units,"
                 stemp = stemp + "b Value, bUnits, c Value, c Units,"
                 stemp = stemp + "d Value, d Units" + vbCrLf
-                For startTime = 1 To Len(stemp)
-                    dchar = Mid(stemp, startTime, 1)
+                For iChar = 1 To Len(stemp)
+                    dchar = Mid(stemp, iChar, 1)
                     dasc = Convert.ToInt32(dchar)
                     If dasc >= 0 And dasc <= 255 Then
                         dbyte = dasc
@@ -190,7 +190,7 @@ Partial Public Class C300
                         dbyte = 63                          'this is a '?'
                     End If
                     BW.Write(dbyte)
-                Next startTime
+                Next iChar
 
 
                 ' Later readings append, so the header appears only once per file.
@@ -236,8 +236,8 @@ Partial Public Class C300
             Mid(WriteString, 46, 6) & "," & sd & ","
 
 
-            For startTime = 1 To Len(OutputData)
-                dchar = Mid(OutputData, startTime, 1)
+            For iChar = 1 To Len(OutputData)
+                dchar = Mid(OutputData, iChar, 1)
                 dasc = Convert.ToInt32(dchar)
                 If dasc >= 0 And dasc <= 255 Then
                     dbyte = dasc
@@ -245,7 +245,7 @@ Partial Public Class C300
                     dbyte = 63                          'this is a '?'
                 End If
                 BW.Write(dbyte)
-            Next startTime
+            Next iChar
 
             BW.Close()
             OutStream.Close()

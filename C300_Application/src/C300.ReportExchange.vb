@@ -945,13 +945,13 @@ Partial Public Class C300
             iDataSaved = 0
             TextBox1.Text = ""
             If (interval.Text <> "") Then
-                Dim iControlProtocol As Integer
+                Dim iIntervalSeconds As Integer
                 Try
                     ' The interval box is in seconds, so "5" gives a 5000 ms tick. The Interval
                     ' error message appears for text that cannot convert to Integer, a product too
                     ' large for Integer, or a value of 0 or less, which the timer rejects.
-                    iControlProtocol = (CType(interval.Text, Integer))
-                    datalogtimer.Interval = iControlProtocol * 1000
+                    iIntervalSeconds = (CType(interval.Text, Integer))
+                    datalogtimer.Interval = iIntervalSeconds * 1000
 
                 Catch e1 As Exception ' datalog exception for data
                     datalogbutton.Text = "Datalog"

@@ -18,14 +18,14 @@ Partial Public Class C300
 	Private Sub SaveDatFile(ByVal fileName As String)
 		Dim i As Short
 		Dim k As Byte
-		Dim m_dataReader As System.IO.FileStream
+		Dim m_dataWriter As System.IO.FileStream
 		Dim fileFormatter As System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
 		fileFormatter = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
-		m_dataReader = New System.IO.FileStream(fileName, System.IO.FileMode.Create, System.IO.FileAccess.Write)
+		m_dataWriter = New System.IO.FileStream(fileName, System.IO.FileMode.Create, System.IO.FileAccess.Write)
 
 		' The model number is written first because every later section and loop count depends on
 		' it.
-		fileFormatter.Serialize(m_dataReader, iMeterModelNumber)
+		fileFormatter.Serialize(m_dataWriter, iMeterModelNumber)
 		If iMeterModelNumber = 5 Or iMeterModelNumber = 4 Then
 			CheckFlowChannelSetupData()
 			CheckFlowKF()
@@ -38,101 +38,101 @@ Partial Public Class C300
 			For i = 0 To k
 				' Each channel takes 20 records, so model 5 (k = 3, four channels) writes 80 here
 				' and model 4 (k = 0) writes 20.
-				fileFormatter.Serialize(m_dataReader, iSensorType(i))
-				fileFormatter.Serialize(m_dataReader, dCellMultiplier(i))
-				fileFormatter.Serialize(m_dataReader, dCellAdder(i))
-				fileFormatter.Serialize(m_dataReader, bExtResetType(i))
-				fileFormatter.Serialize(m_dataReader, bExtReset(i))
-				fileFormatter.Serialize(m_dataReader, dPipeIDUnit(i))
-				fileFormatter.Serialize(m_dataReader, dPipeID(i))
-				fileFormatter.Serialize(m_dataReader, dFlowType2M(i))
-				fileFormatter.Serialize(m_dataReader, dFlowK1(i))
-				fileFormatter.Serialize(m_dataReader, dFlowF1(i))
-				fileFormatter.Serialize(m_dataReader, dFlowK2(i))
-				fileFormatter.Serialize(m_dataReader, dFlowF2(i))
-				fileFormatter.Serialize(m_dataReader, dFlowK3(i))
-				fileFormatter.Serialize(m_dataReader, dFlowF3(i))
-				fileFormatter.Serialize(m_dataReader, dFlowK4(i))
-				fileFormatter.Serialize(m_dataReader, dFlowF4(i))
-				fileFormatter.Serialize(m_dataReader, dFlowK5(i))
-				fileFormatter.Serialize(m_dataReader, dFlowF5(i))
-				fileFormatter.Serialize(m_dataReader, dFlowK6(i))
-				fileFormatter.Serialize(m_dataReader, dFlowF6(i))
+				fileFormatter.Serialize(m_dataWriter, iSensorType(i))
+				fileFormatter.Serialize(m_dataWriter, dCellMultiplier(i))
+				fileFormatter.Serialize(m_dataWriter, dCellAdder(i))
+				fileFormatter.Serialize(m_dataWriter, bExtResetType(i))
+				fileFormatter.Serialize(m_dataWriter, bExtReset(i))
+				fileFormatter.Serialize(m_dataWriter, dPipeIDUnit(i))
+				fileFormatter.Serialize(m_dataWriter, dPipeID(i))
+				fileFormatter.Serialize(m_dataWriter, dFlowType2M(i))
+				fileFormatter.Serialize(m_dataWriter, dFlowK1(i))
+				fileFormatter.Serialize(m_dataWriter, dFlowF1(i))
+				fileFormatter.Serialize(m_dataWriter, dFlowK2(i))
+				fileFormatter.Serialize(m_dataWriter, dFlowF2(i))
+				fileFormatter.Serialize(m_dataWriter, dFlowK3(i))
+				fileFormatter.Serialize(m_dataWriter, dFlowF3(i))
+				fileFormatter.Serialize(m_dataWriter, dFlowK4(i))
+				fileFormatter.Serialize(m_dataWriter, dFlowF4(i))
+				fileFormatter.Serialize(m_dataWriter, dFlowK5(i))
+				fileFormatter.Serialize(m_dataWriter, dFlowF5(i))
+				fileFormatter.Serialize(m_dataWriter, dFlowK6(i))
+				fileFormatter.Serialize(m_dataWriter, dFlowF6(i))
 			Next i
 			CheckFlowMeasurementSetupData()
 			If iMeterModelNumber = 5 Then
 				k = 7
 				For i = 0 To k
-					fileFormatter.Serialize(m_dataReader, iModes(i))
-					fileFormatter.Serialize(m_dataReader, iRanges(i))
-					fileFormatter.Serialize(m_dataReader, iAvgMode(i))
-					fileFormatter.Serialize(m_dataReader, iDisplayResolution(i))
+					fileFormatter.Serialize(m_dataWriter, iModes(i))
+					fileFormatter.Serialize(m_dataWriter, iRanges(i))
+					fileFormatter.Serialize(m_dataWriter, iAvgMode(i))
+					fileFormatter.Serialize(m_dataWriter, iDisplayResolution(i))
 				Next i
 			Else
 				k = 7
 				' Model 4 writes only the odd slots 1, 3, 5 and 7. Its file holds four measurement
 				' groups of four values each (16 records), not slots 0 to 3.
 				For i = 1 To k Step 2
-					fileFormatter.Serialize(m_dataReader, iModes(i))
-					fileFormatter.Serialize(m_dataReader, iRanges(i))
-					fileFormatter.Serialize(m_dataReader, iAvgMode(i))
-					fileFormatter.Serialize(m_dataReader, iDisplayResolution(i))
+					fileFormatter.Serialize(m_dataWriter, iModes(i))
+					fileFormatter.Serialize(m_dataWriter, iRanges(i))
+					fileFormatter.Serialize(m_dataWriter, iAvgMode(i))
+					fileFormatter.Serialize(m_dataWriter, iDisplayResolution(i))
 				Next i
 			End If
 
 			CheckAlarmCleanSetupData()
 			' The flow path writes only these three alarm values. Clean relay, interval and time
 			' are not part of its layout.
-			fileFormatter.Serialize(m_dataReader, iAlarmRelay)
-			fileFormatter.Serialize(m_dataReader, iPowerFailure)
-			fileFormatter.Serialize(m_dataReader, iSoftwareFailure)
+			fileFormatter.Serialize(m_dataWriter, iAlarmRelay)
+			fileFormatter.Serialize(m_dataWriter, iPowerFailure)
+			fileFormatter.Serialize(m_dataWriter, iSoftwareFailure)
 
 			CheckFlowDisplaySetupData()
 			If iMeterModelNumber = 5 Then
 				k = 7
 				For i = 0 To k
-					fileFormatter.Serialize(m_dataReader, iDisplayOnMeasurement(i))
+					fileFormatter.Serialize(m_dataWriter, iDisplayOnMeasurement(i))
 				Next i
 				' Model 5 stores eight display entries and four names; model 4 stores four entries
 				' and two names.
-				fileFormatter.Serialize(m_dataReader, sName)
-				fileFormatter.Serialize(m_dataReader, sName_1)
-				fileFormatter.Serialize(m_dataReader, sName_2)
-				fileFormatter.Serialize(m_dataReader, sName_3)
+				fileFormatter.Serialize(m_dataWriter, sName)
+				fileFormatter.Serialize(m_dataWriter, sName_1)
+				fileFormatter.Serialize(m_dataWriter, sName_2)
+				fileFormatter.Serialize(m_dataWriter, sName_3)
 			Else
 				k = 3
 				For i = 0 To k
-					fileFormatter.Serialize(m_dataReader, iDisplayOnMeasurement(i))
+					fileFormatter.Serialize(m_dataWriter, iDisplayOnMeasurement(i))
 				Next i
-				fileFormatter.Serialize(m_dataReader, sName)
-				fileFormatter.Serialize(m_dataReader, sName_1)
+				fileFormatter.Serialize(m_dataWriter, sName)
+				fileFormatter.Serialize(m_dataWriter, sName_1)
 			End If
-			fileFormatter.Serialize(m_dataReader, iBackLihgt)
-			fileFormatter.Serialize(m_dataReader, iErrorDisplay)
+			fileFormatter.Serialize(m_dataWriter, iBackLihgt)
+			fileFormatter.Serialize(m_dataWriter, iErrorDisplay)
 
 			CheckHoldSetupData()
-			fileFormatter.Serialize(m_dataReader, iCalHold)
-			fileFormatter.Serialize(m_dataReader, iUSB)
-			fileFormatter.Serialize(m_dataReader, iHold)
-			fileFormatter.Serialize(m_dataReader, iDigitalLine1)
+			fileFormatter.Serialize(m_dataWriter, iCalHold)
+			fileFormatter.Serialize(m_dataWriter, iUSB)
+			fileFormatter.Serialize(m_dataWriter, iHold)
+			fileFormatter.Serialize(m_dataWriter, iDigitalLine1)
 			' The second digital line is in the flow layout only for model 5. The non-flow path
 			' always writes it.
 			If iMeterModelNumber = 5 Then
-				fileFormatter.Serialize(m_dataReader, iDigitalLine2)
+				fileFormatter.Serialize(m_dataWriter, iDigitalLine2)
 			End If
 
 			CheckSystemSetupData()
-			fileFormatter.Serialize(m_dataReader, iLanguage)
-			fileFormatter.Serialize(m_dataReader, iCalMenuOffOn)
-			fileFormatter.Serialize(m_dataReader, iLockoutStates)
-			fileFormatter.Serialize(m_dataReader, iPassword)
-			fileFormatter.Serialize(m_dataReader, iPassword_1)
-			fileFormatter.Serialize(m_dataReader, bCalKey)
-			fileFormatter.Serialize(m_dataReader, bQuickSetup)
-			fileFormatter.Serialize(m_dataReader, bConfigMenu)
-			fileFormatter.Serialize(m_dataReader, bSystemMenu)
-			fileFormatter.Serialize(m_dataReader, bPIDMenu)
-			fileFormatter.Serialize(m_dataReader, bServiceMenu)
+			fileFormatter.Serialize(m_dataWriter, iLanguage)
+			fileFormatter.Serialize(m_dataWriter, iCalMenuOffOn)
+			fileFormatter.Serialize(m_dataWriter, iLockoutStates)
+			fileFormatter.Serialize(m_dataWriter, iPassword)
+			fileFormatter.Serialize(m_dataWriter, iPassword_1)
+			fileFormatter.Serialize(m_dataWriter, bCalKey)
+			fileFormatter.Serialize(m_dataWriter, bQuickSetup)
+			fileFormatter.Serialize(m_dataWriter, bConfigMenu)
+			fileFormatter.Serialize(m_dataWriter, bSystemMenu)
+			fileFormatter.Serialize(m_dataWriter, bPIDMenu)
+			fileFormatter.Serialize(m_dataWriter, bServiceMenu)
 		Else
 			CheckChannelSetupData()
 			' Models 1, 2, 7, 8 and 15 write two channels; every other non-flow model writes one.
@@ -142,13 +142,13 @@ Partial Public Class C300
 				k = 0
 			End If
 			For i = 0 To k
-				fileFormatter.Serialize(m_dataReader, iSensorType(i))
-				fileFormatter.Serialize(m_dataReader, dCellMultiplier(i))
-				fileFormatter.Serialize(m_dataReader, dCellTempMultipliter(i))
-				fileFormatter.Serialize(m_dataReader, dCellAdder(i))
-				fileFormatter.Serialize(m_dataReader, dCellTempAdder(i))
-				fileFormatter.Serialize(m_dataReader, bManTempState(i))
-				fileFormatter.Serialize(m_dataReader, dManTemp(i))
+				fileFormatter.Serialize(m_dataWriter, iSensorType(i))
+				fileFormatter.Serialize(m_dataWriter, dCellMultiplier(i))
+				fileFormatter.Serialize(m_dataWriter, dCellTempMultipliter(i))
+				fileFormatter.Serialize(m_dataWriter, dCellAdder(i))
+				fileFormatter.Serialize(m_dataWriter, dCellTempAdder(i))
+				fileFormatter.Serialize(m_dataWriter, bManTempState(i))
+				fileFormatter.Serialize(m_dataWriter, dManTemp(i))
 			Next i
 			' Only these models carry pH values. The same model list also decides whether the two
 			' diagnostic failure flags follow the clean settings.
@@ -158,12 +158,12 @@ Partial Public Class C300
 				' as many channels as were written there. Changing k between the two loops changes
 				' the file layout.
 				For i = 0 To k
-					fileFormatter.Serialize(m_dataReader, dIP(i))
-					fileFormatter.Serialize(m_dataReader, dSTC(i))
-					fileFormatter.Serialize(m_dataReader, iPHBuffer(i))
-					fileFormatter.Serialize(m_dataReader, iPHDrift(i))
-					fileFormatter.Serialize(m_dataReader, iPHManualTState(i))
-					fileFormatter.Serialize(m_dataReader, dIPManualTemp(i))
+					fileFormatter.Serialize(m_dataWriter, dIP(i))
+					fileFormatter.Serialize(m_dataWriter, dSTC(i))
+					fileFormatter.Serialize(m_dataWriter, iPHBuffer(i))
+					fileFormatter.Serialize(m_dataWriter, iPHDrift(i))
+					fileFormatter.Serialize(m_dataWriter, iPHManualTState(i))
+					fileFormatter.Serialize(m_dataWriter, dIPManualTemp(i))
 				Next i
 			End If
 			If iMeterModelNumber = 2 Or iMeterModelNumber = 8 Or iMeterModelNumber = 12 Or iMeterModelNumber = 14 Or iMeterModelNumber = 15 Then
@@ -171,70 +171,70 @@ Partial Public Class C300
 				' Reuses k the same way as the pH block, giving one or two channels of
 				' dissolved-oxygen values to match the channel count.
 				For i = 0 To k
-					fileFormatter.Serialize(m_dataReader, dSalinity(i))
-					fileFormatter.Serialize(m_dataReader, dHumidity(i))
-					fileFormatter.Serialize(m_dataReader, dAtmPressure(i))
-					fileFormatter.Serialize(m_dataReader, dProPressure(i))
-					fileFormatter.Serialize(m_dataReader, iAtmUnit(i))
-					fileFormatter.Serialize(m_dataReader, iProUnit(i))
+					fileFormatter.Serialize(m_dataWriter, dSalinity(i))
+					fileFormatter.Serialize(m_dataWriter, dHumidity(i))
+					fileFormatter.Serialize(m_dataWriter, dAtmPressure(i))
+					fileFormatter.Serialize(m_dataWriter, dProPressure(i))
+					fileFormatter.Serialize(m_dataWriter, iAtmUnit(i))
+					fileFormatter.Serialize(m_dataWriter, iProUnit(i))
 				Next i
 			End If
 			CheckMeasurementSetupData()
 			k = 3
 			' Four measurements for every non-flow model, whether it has one channel or two.
 			For i = 0 To k
-				fileFormatter.Serialize(m_dataReader, iMeasurementOnChannel(i))
-				fileFormatter.Serialize(m_dataReader, iModes(i))
-				fileFormatter.Serialize(m_dataReader, iRanges(i))
-				fileFormatter.Serialize(m_dataReader, iCompMode(i))
-				fileFormatter.Serialize(m_dataReader, dCompLinearValue(i))
-				fileFormatter.Serialize(m_dataReader, iAvgMode(i))
-				fileFormatter.Serialize(m_dataReader, iDisplayResolution(i))
+				fileFormatter.Serialize(m_dataWriter, iMeasurementOnChannel(i))
+				fileFormatter.Serialize(m_dataWriter, iModes(i))
+				fileFormatter.Serialize(m_dataWriter, iRanges(i))
+				fileFormatter.Serialize(m_dataWriter, iCompMode(i))
+				fileFormatter.Serialize(m_dataWriter, dCompLinearValue(i))
+				fileFormatter.Serialize(m_dataWriter, iAvgMode(i))
+				fileFormatter.Serialize(m_dataWriter, iDisplayResolution(i))
 			Next i
 
 			CheckAlarmCleanSetupData()
-			fileFormatter.Serialize(m_dataReader, iAlarmRelay)
-			fileFormatter.Serialize(m_dataReader, iPowerFailure)
-			fileFormatter.Serialize(m_dataReader, iSoftwareFailure)
-			fileFormatter.Serialize(m_dataReader, iCleanRelay)
-			fileFormatter.Serialize(m_dataReader, dCleanInterval)
-			fileFormatter.Serialize(m_dataReader, dCleanTime)
+			fileFormatter.Serialize(m_dataWriter, iAlarmRelay)
+			fileFormatter.Serialize(m_dataWriter, iPowerFailure)
+			fileFormatter.Serialize(m_dataWriter, iSoftwareFailure)
+			fileFormatter.Serialize(m_dataWriter, iCleanRelay)
+			fileFormatter.Serialize(m_dataWriter, dCleanInterval)
+			fileFormatter.Serialize(m_dataWriter, dCleanTime)
 			' Same model list as the pH block.
 			If iMeterModelNumber = 2 Or iMeterModelNumber = 8 Or iMeterModelNumber = 3 Or iMeterModelNumber = 9 Or iMeterModelNumber = 14 Or iMeterModelNumber = 15 Then
-				fileFormatter.Serialize(m_dataReader, iRgDiagFailure)
-				fileFormatter.Serialize(m_dataReader, iRrDiagFailure)
+				fileFormatter.Serialize(m_dataWriter, iRgDiagFailure)
+				fileFormatter.Serialize(m_dataWriter, iRrDiagFailure)
 			End If
 
 			CheckDisplaySetupData()
 			' Non-flow models always write four display entries and two names.
-			fileFormatter.Serialize(m_dataReader, iDisplayOnMeasurement(0))
-			fileFormatter.Serialize(m_dataReader, iDisplayOnMeasurement(1))
-			fileFormatter.Serialize(m_dataReader, iDisplayOnMeasurement(2))
-			fileFormatter.Serialize(m_dataReader, iDisplayOnMeasurement(3))
-			fileFormatter.Serialize(m_dataReader, sName)
-			fileFormatter.Serialize(m_dataReader, sName_1)
-			fileFormatter.Serialize(m_dataReader, iBackLihgt)
-			fileFormatter.Serialize(m_dataReader, iErrorDisplay)
+			fileFormatter.Serialize(m_dataWriter, iDisplayOnMeasurement(0))
+			fileFormatter.Serialize(m_dataWriter, iDisplayOnMeasurement(1))
+			fileFormatter.Serialize(m_dataWriter, iDisplayOnMeasurement(2))
+			fileFormatter.Serialize(m_dataWriter, iDisplayOnMeasurement(3))
+			fileFormatter.Serialize(m_dataWriter, sName)
+			fileFormatter.Serialize(m_dataWriter, sName_1)
+			fileFormatter.Serialize(m_dataWriter, iBackLihgt)
+			fileFormatter.Serialize(m_dataWriter, iErrorDisplay)
 
 			CheckHoldSetupData()
-			fileFormatter.Serialize(m_dataReader, iCalHold)
-			fileFormatter.Serialize(m_dataReader, iUSB)
-			fileFormatter.Serialize(m_dataReader, iHold)
-			fileFormatter.Serialize(m_dataReader, iDigitalLine1)
-			fileFormatter.Serialize(m_dataReader, iDigitalLine2)
+			fileFormatter.Serialize(m_dataWriter, iCalHold)
+			fileFormatter.Serialize(m_dataWriter, iUSB)
+			fileFormatter.Serialize(m_dataWriter, iHold)
+			fileFormatter.Serialize(m_dataWriter, iDigitalLine1)
+			fileFormatter.Serialize(m_dataWriter, iDigitalLine2)
 
 			CheckSystemSetupData()
-			fileFormatter.Serialize(m_dataReader, iLanguage)
-			fileFormatter.Serialize(m_dataReader, iCalMenuOffOn)
-			fileFormatter.Serialize(m_dataReader, iLockoutStates)
-			fileFormatter.Serialize(m_dataReader, iPassword)
-			fileFormatter.Serialize(m_dataReader, iPassword_1)
-			fileFormatter.Serialize(m_dataReader, bCalKey)
-			fileFormatter.Serialize(m_dataReader, bQuickSetup)
-			fileFormatter.Serialize(m_dataReader, bConfigMenu)
-			fileFormatter.Serialize(m_dataReader, bSystemMenu)
-			fileFormatter.Serialize(m_dataReader, bPIDMenu)
-			fileFormatter.Serialize(m_dataReader, bServiceMenu)
+			fileFormatter.Serialize(m_dataWriter, iLanguage)
+			fileFormatter.Serialize(m_dataWriter, iCalMenuOffOn)
+			fileFormatter.Serialize(m_dataWriter, iLockoutStates)
+			fileFormatter.Serialize(m_dataWriter, iPassword)
+			fileFormatter.Serialize(m_dataWriter, iPassword_1)
+			fileFormatter.Serialize(m_dataWriter, bCalKey)
+			fileFormatter.Serialize(m_dataWriter, bQuickSetup)
+			fileFormatter.Serialize(m_dataWriter, bConfigMenu)
+			fileFormatter.Serialize(m_dataWriter, bSystemMenu)
+			fileFormatter.Serialize(m_dataWriter, bPIDMenu)
+			fileFormatter.Serialize(m_dataWriter, bServiceMenu)
 		End If
 
 		' Four analog outputs for these models, two for the rest.
@@ -246,17 +246,17 @@ Partial Public Class C300
 
 		CheckAnalogSetupData()
 		For i = 0 To k
-			fileFormatter.Serialize(m_dataReader, iAoutSignal(i))
-			fileFormatter.Serialize(m_dataReader, bAoutErr(i))
-			fileFormatter.Serialize(m_dataReader, bAoutType(i))
-			fileFormatter.Serialize(m_dataReader, bAoutRange(i))
-			fileFormatter.Serialize(m_dataReader, iAoutUnit(i))
-			fileFormatter.Serialize(m_dataReader, dAoutMin(i))
-			fileFormatter.Serialize(m_dataReader, dAoutMid(i))
-			fileFormatter.Serialize(m_dataReader, dAoutMax(i))
-			fileFormatter.Serialize(m_dataReader, bAoutDecade(i))
-			fileFormatter.Serialize(m_dataReader, bAoutHoldType(i))
-			fileFormatter.Serialize(m_dataReader, dAoutHoldOnFixedValue(i))
+			fileFormatter.Serialize(m_dataWriter, iAoutSignal(i))
+			fileFormatter.Serialize(m_dataWriter, bAoutErr(i))
+			fileFormatter.Serialize(m_dataWriter, bAoutType(i))
+			fileFormatter.Serialize(m_dataWriter, bAoutRange(i))
+			fileFormatter.Serialize(m_dataWriter, iAoutUnit(i))
+			fileFormatter.Serialize(m_dataWriter, dAoutMin(i))
+			fileFormatter.Serialize(m_dataWriter, dAoutMid(i))
+			fileFormatter.Serialize(m_dataWriter, dAoutMax(i))
+			fileFormatter.Serialize(m_dataWriter, bAoutDecade(i))
+			fileFormatter.Serialize(m_dataWriter, bAoutHoldType(i))
+			fileFormatter.Serialize(m_dataWriter, dAoutHoldOnFixedValue(i))
 		Next i
 
 		CheckSetpointSetupData()
@@ -271,13 +271,13 @@ Partial Public Class C300
 			End If
 		End If
 		For i = 0 To k
-			fileFormatter.Serialize(m_dataReader, iSpSignal(i))
-			fileFormatter.Serialize(m_dataReader, iSpType(i))
-			fileFormatter.Serialize(m_dataReader, iSpRelay(i))
-			fileFormatter.Serialize(m_dataReader, bSpIgnorOver(i))
-			fileFormatter.Serialize(m_dataReader, iSpUnit(i))
-			fileFormatter.Serialize(m_dataReader, dSpValue(i))
-			fileFormatter.Serialize(m_dataReader, dSpValue_2(i))
+			fileFormatter.Serialize(m_dataWriter, iSpSignal(i))
+			fileFormatter.Serialize(m_dataWriter, iSpType(i))
+			fileFormatter.Serialize(m_dataWriter, iSpRelay(i))
+			fileFormatter.Serialize(m_dataWriter, bSpIgnorOver(i))
+			fileFormatter.Serialize(m_dataWriter, iSpUnit(i))
+			fileFormatter.Serialize(m_dataWriter, dSpValue(i))
+			fileFormatter.Serialize(m_dataWriter, dSpValue_2(i))
 		Next i
 
 		' Six relays or four. Model 5 is not in this list, so it writes four relays even though it
@@ -289,42 +289,42 @@ Partial Public Class C300
 		End If
 		CheckRelaySetupData()
 		For i = 0 To k
-			fileFormatter.Serialize(m_dataReader, iRDelay(i))
-			fileFormatter.Serialize(m_dataReader, iRHyster(i))
-			fileFormatter.Serialize(m_dataReader, iRelayHold(i))
-			fileFormatter.Serialize(m_dataReader, iRNormal(i))
+			fileFormatter.Serialize(m_dataWriter, iRDelay(i))
+			fileFormatter.Serialize(m_dataWriter, iRHyster(i))
+			fileFormatter.Serialize(m_dataWriter, iRelayHold(i))
+			fileFormatter.Serialize(m_dataWriter, iRNormal(i))
 		Next i
 
 		CheckPIDSetupData()
-		fileFormatter.Serialize(m_dataReader, iPIDAutoOrManual)
-		fileFormatter.Serialize(m_dataReader, iPIDDisplay)
-		fileFormatter.Serialize(m_dataReader, iPIDSig)
-		fileFormatter.Serialize(m_dataReader, dPIDGain)
-		fileFormatter.Serialize(m_dataReader, dPIDTr)
-		fileFormatter.Serialize(m_dataReader, dPIDTd)
-		fileFormatter.Serialize(m_dataReader, iPIDUnit)
-		fileFormatter.Serialize(m_dataReader, dPIDSPValue)
-		fileFormatter.Serialize(m_dataReader, dPIDDeadBand)
-		fileFormatter.Serialize(m_dataReader, dPIDPorgLow)
-		fileFormatter.Serialize(m_dataReader, dPIDPorgHigh)
-		fileFormatter.Serialize(m_dataReader, dPIDCornerLowx)
-		fileFormatter.Serialize(m_dataReader, dPIDCornerLowy)
-		fileFormatter.Serialize(m_dataReader, dPIDCornerHighx)
-		fileFormatter.Serialize(m_dataReader, dPIDCornerHighy)
-		fileFormatter.Serialize(m_dataReader, iPIDMode)
-		fileFormatter.Serialize(m_dataReader, iPIDFirstRelay)
-		fileFormatter.Serialize(m_dataReader, iPIDSecondRelay)
-		fileFormatter.Serialize(m_dataReader, iPIDFirstAout)
-		fileFormatter.Serialize(m_dataReader, iPIDSecondAout)
-		fileFormatter.Serialize(m_dataReader, iPIDRelayMode)
-		fileFormatter.Serialize(m_dataReader, iPIDPulseLength)
-		fileFormatter.Serialize(m_dataReader, iPIDPulseFrequency)
+		fileFormatter.Serialize(m_dataWriter, iPIDAutoOrManual)
+		fileFormatter.Serialize(m_dataWriter, iPIDDisplay)
+		fileFormatter.Serialize(m_dataWriter, iPIDSig)
+		fileFormatter.Serialize(m_dataWriter, dPIDGain)
+		fileFormatter.Serialize(m_dataWriter, dPIDTr)
+		fileFormatter.Serialize(m_dataWriter, dPIDTd)
+		fileFormatter.Serialize(m_dataWriter, iPIDUnit)
+		fileFormatter.Serialize(m_dataWriter, dPIDSPValue)
+		fileFormatter.Serialize(m_dataWriter, dPIDDeadBand)
+		fileFormatter.Serialize(m_dataWriter, dPIDPorgLow)
+		fileFormatter.Serialize(m_dataWriter, dPIDPorgHigh)
+		fileFormatter.Serialize(m_dataWriter, dPIDCornerLowx)
+		fileFormatter.Serialize(m_dataWriter, dPIDCornerLowy)
+		fileFormatter.Serialize(m_dataWriter, dPIDCornerHighx)
+		fileFormatter.Serialize(m_dataWriter, dPIDCornerHighy)
+		fileFormatter.Serialize(m_dataWriter, iPIDMode)
+		fileFormatter.Serialize(m_dataWriter, iPIDFirstRelay)
+		fileFormatter.Serialize(m_dataWriter, iPIDSecondRelay)
+		fileFormatter.Serialize(m_dataWriter, iPIDFirstAout)
+		fileFormatter.Serialize(m_dataWriter, iPIDSecondAout)
+		fileFormatter.Serialize(m_dataWriter, iPIDRelayMode)
+		fileFormatter.Serialize(m_dataWriter, iPIDPulseLength)
+		fileFormatter.Serialize(m_dataWriter, iPIDPulseFrequency)
 		' The cell open and short failure flags sit inside the PID block in the file, so they move
 		' with it, not with the alarm values.
-		fileFormatter.Serialize(m_dataReader, iCellOpenFailure)
-		fileFormatter.Serialize(m_dataReader, iCellShortFailure)
-		fileFormatter.Serialize(m_dataReader, iPIDRelayHold)
-		fileFormatter.Serialize(m_dataReader, iPIDAoutHold)
+		fileFormatter.Serialize(m_dataWriter, iCellOpenFailure)
+		fileFormatter.Serialize(m_dataWriter, iCellShortFailure)
+		fileFormatter.Serialize(m_dataWriter, iPIDRelayHold)
+		fileFormatter.Serialize(m_dataWriter, iPIDAoutHold)
 		' Hysteresis flags and decimals are the last records and are written only for non-flow
 		' models, with the same six-or-four count as the relay block.
 		If Not ((iMeterModelNumber = 4) Or (iMeterModelNumber = 5)) Then
@@ -334,10 +334,10 @@ Partial Public Class C300
 				k = 3
 			End If
 			For i = 0 To k
-				fileFormatter.Serialize(m_dataReader, iRHysterFlag(i))
-				fileFormatter.Serialize(m_dataReader, iRHysterDecimal(i))
+				fileFormatter.Serialize(m_dataWriter, iRHysterFlag(i))
+				fileFormatter.Serialize(m_dataWriter, iRHysterDecimal(i))
 			Next i
 		End If
-		m_dataReader.Close()
+		m_dataWriter.Close()
 	End Sub
 End Class

@@ -200,11 +200,11 @@ Partial Public Class M200
             End If
         End If
 
-        Dim bbb As Byte
+        Dim SaveByte As Byte
         Dim binwrite As BinaryWriter
         Dim newchar As Char
-        Dim newbytes As Integer
-        Dim iwScrap As Integer
+        Dim iCharCode As Integer
+        Dim iChar As Integer
         Dim fs As FileStream
 
         ' AppendFlag is True when the file already exists or a header has been written, so headers
@@ -237,30 +237,30 @@ Partial Public Class M200
 
                 ' Each character becomes one byte: codes 0 to 255 are kept, anything higher is written
                 ' as 63 ("?"). For example "µ" (181) is kept as byte B5, "Ω" (937) becomes "?".
-                For iwScrap = 1 To Len(tmpS)
-                    newchar = CChar(Mid(tmpS, iwScrap, 1))
-                    newbytes = Convert.ToInt32(newchar)
-                    If newbytes >= 0 And newbytes <= 255 Then
-                        bbb = CType(newbytes, Byte)
+                For iChar = 1 To Len(tmpS)
+                    newchar = CChar(Mid(tmpS, iChar, 1))
+                    iCharCode = Convert.ToInt32(newchar)
+                    If iCharCode >= 0 And iCharCode <= 255 Then
+                        SaveByte = CType(iCharCode, Byte)
                     Else
-                        bbb = CType(63, Byte)
+                        SaveByte = CType(63, Byte)
                     End If
-                    binwrite.Write(bbb)
+                    binwrite.Write(SaveByte)
                 Next
 
                 tmpS = "Date, Time, AP Value, AP Units,"
                 tmpS = tmpS & "As Value, AsUnits, BP Value, BP Units,"
                 tmpS = tmpS & "Bs Value, BS Units" & vbNewLine
 
-                For iwScrap = 1 To Len(tmpS)
-                    newchar = CChar(Mid(tmpS, iwScrap, 1))
-                    newbytes = Convert.ToInt32(newchar)
-                    If newbytes >= 0 And newbytes <= 255 Then
-                        bbb = CType(newbytes, Byte)
+                For iChar = 1 To Len(tmpS)
+                    newchar = CChar(Mid(tmpS, iChar, 1))
+                    iCharCode = Convert.ToInt32(newchar)
+                    If iCharCode >= 0 And iCharCode <= 255 Then
+                        SaveByte = CType(iCharCode, Byte)
                     Else
-                        bbb = CType(63, Byte)
+                        SaveByte = CType(63, Byte)
                     End If
-                    binwrite.Write(bbb)
+                    binwrite.Write(SaveByte)
                 Next
                 ' Later writes must append, or FileMode.Create would truncate the file and its header.
                 AppendFlag = True
@@ -270,15 +270,15 @@ Partial Public Class M200
             ' records.
             Dim stmp As String = vbNewLine & comments.Text & vbNewLine
 
-            For iwScrap = 1 To Len(stmp)
-                newchar = CChar(Mid(stmp, iwScrap, 1))
-                newbytes = Convert.ToInt32(newchar)
-                If newbytes >= 0 And newbytes <= 255 Then
-                    bbb = CType(newbytes, Byte)
+            For iChar = 1 To Len(stmp)
+                newchar = CChar(Mid(stmp, iChar, 1))
+                iCharCode = Convert.ToInt32(newchar)
+                If iCharCode >= 0 And iCharCode <= 255 Then
+                    SaveByte = CType(iCharCode, Byte)
                 Else
-                    bbb = CType(63, Byte)
+                    SaveByte = CType(63, Byte)
                 End If
-                binwrite.Write(bbb)
+                binwrite.Write(SaveByte)
             Next
             comments.Text = ""
 
@@ -391,11 +391,11 @@ Partial Public Class M200
     ''' logged nor shown.
     ''' </summary>
     Private Sub Dataloging()
-        Dim bbb As Byte
+        Dim SaveByte As Byte
         Dim binwrite As BinaryWriter
         Dim newchar As Char
-        Dim newbytes As Integer
-        Dim iwScrap As Integer
+        Dim iCharCode As Integer
+        Dim iChar As Integer
         Dim fs As FileStream
 
         If Mid(sCommandResponse, 1, 1) = "D" Then
@@ -441,28 +441,28 @@ Partial Public Class M200
                     Dim tmpS As String
                     tmpS = Me.Text & vbNewLine
 
-                    For iwScrap = 1 To Len(tmpS)
-                        newchar = CChar(Mid(tmpS, iwScrap, 1))
-                        newbytes = Convert.ToInt32(newchar)
-                        If newbytes >= 0 And newbytes <= 255 Then
-                            bbb = CType(newbytes, Byte)
+                    For iChar = 1 To Len(tmpS)
+                        newchar = CChar(Mid(tmpS, iChar, 1))
+                        iCharCode = Convert.ToInt32(newchar)
+                        If iCharCode >= 0 And iCharCode <= 255 Then
+                            SaveByte = CType(iCharCode, Byte)
                         Else
-                            bbb = CType(63, Byte)
+                            SaveByte = CType(63, Byte)
                         End If
-                        binwrite.Write(bbb)
+                        binwrite.Write(SaveByte)
                     Next
 
                     tmpS = "M200 Data Collection" & vbNewLine
 
-                    For iwScrap = 1 To Len(tmpS)
-                        newchar = CChar(Mid(tmpS, iwScrap, 1))
-                        newbytes = Convert.ToInt32(newchar)
-                        If newbytes >= 0 And newbytes <= 255 Then
-                            bbb = CType(newbytes, Byte)
+                    For iChar = 1 To Len(tmpS)
+                        newchar = CChar(Mid(tmpS, iChar, 1))
+                        iCharCode = Convert.ToInt32(newchar)
+                        If iCharCode >= 0 And iCharCode <= 255 Then
+                            SaveByte = CType(iCharCode, Byte)
                         Else
-                            bbb = CType(63, Byte)
+                            SaveByte = CType(63, Byte)
                         End If
-                        binwrite.Write(bbb)
+                        binwrite.Write(SaveByte)
                     Next
 
 
@@ -470,15 +470,15 @@ Partial Public Class M200
                     tmpS = tmpS & "b Value, bUnits, c Value, c Units,"
                     tmpS = tmpS & "d Value, d Units" & vbNewLine
 
-                    For iwScrap = 1 To Len(tmpS)
-                        newchar = CChar(Mid(tmpS, iwScrap, 1))
-                        newbytes = Convert.ToInt32(newchar)
-                        If newbytes >= 0 And newbytes <= 255 Then
-                            bbb = CType(newbytes, Byte)
+                    For iChar = 1 To Len(tmpS)
+                        newchar = CChar(Mid(tmpS, iChar, 1))
+                        iCharCode = Convert.ToInt32(newchar)
+                        If iCharCode >= 0 And iCharCode <= 255 Then
+                            SaveByte = CType(iCharCode, Byte)
                         Else
-                            bbb = CType(63, Byte)
+                            SaveByte = CType(63, Byte)
                         End If
-                        binwrite.Write(bbb)
+                        binwrite.Write(SaveByte)
                     Next
                     AppendFlag = True
                 End If
@@ -523,16 +523,16 @@ Partial Public Class M200
                 & Mid(WriteString, 32, 6) & "," & sc & ", " _
                 & Mid(WriteString, 46, 6) & "," & sd + ","
 
-                For iwScrap = 1 To Len(OutputData)
-                    newchar = CChar(Mid(OutputData, iwScrap, 1))
-                    newbytes = Convert.ToInt32(newchar)
-                    If newbytes >= 0 And newbytes <= 255 Then
-                        bbb = CType(newbytes, Byte)
+                For iChar = 1 To Len(OutputData)
+                    newchar = CChar(Mid(OutputData, iChar, 1))
+                    iCharCode = Convert.ToInt32(newchar)
+                    If iCharCode >= 0 And iCharCode <= 255 Then
+                        SaveByte = CType(iCharCode, Byte)
                     Else
-                        bbb = CType(63, Byte)
+                        SaveByte = CType(63, Byte)
                     End If
 
-                    binwrite.Write(bbb)
+                    binwrite.Write(SaveByte)
                 Next
                 binwrite.Close()
                 fs.Close()
