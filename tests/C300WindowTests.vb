@@ -214,7 +214,13 @@ Public Class C300WindowTests
 
     <Fact>
     Public Sub ReadsAndClearsTheMetersMessages()
-        Dim f = Open("58001316", "FM00=Sensor fault")
+        Dim f As C300 = Nothing
+        For Each part In {"58000312", "58001316"}
+            TestUi.CloseAll()
+            f = Open(part, "FM00=Sensor fault")
+            Press(f, "holdget")
+            Assert.Equal("Sensor fault" & vbCrLf & "No problems reported" & vbCrLf, C(f, "messages").Text)
+        Next
         TestUi.Click(C(f, "readmessage"))
         Assert.Contains("Sensor fault", C(f, "messages").Text)
         Assert.Contains("No problems reported", C(f, "messages").Text)

@@ -213,6 +213,8 @@ Public Class M200WindowTests
     Public Sub ReadMessagesAndClearMessages()
         MeterStandIn.SetValue("FM00", "Sensor A fault")
         Dim f = Open("52121554")
+        ClickAndWait(f, f.holdget)
+        Assert.Equal("Sensor A fault" & vbCrLf & "No problems reported" & vbCrLf, f.messages.Text)
         Dim n = MeterStandIn.Commands().Length
         TestUi.Click(f.readmessage)
         Assert.StartsWith(vbCrLf & "Sensor A fault" & vbCrLf & "No problems reported", f.messages.Text)

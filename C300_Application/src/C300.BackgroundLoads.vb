@@ -2331,7 +2331,8 @@ Partial Public Class C300
             ResponsePrefix = "F" & x.ToString("d1") & "="
             SendandReadNew()
             If Mid(sLastString, 1, 3) = ResponsePrefix Then
-                sMessage = sMessage & Mid(sLastString, 4, 50) & vbNewLine
+                ' The reply's stop byte is dropped: a 0x00 would end the box's text there.
+                sMessage = sMessage & Mid(sLastString, 4, 50).TrimEnd(Chr(0), Chr(&H14)) & vbNewLine
                 If Mid(sLastString, 4, 20) = "No problems reported" Then Exit For
             End If
         Next

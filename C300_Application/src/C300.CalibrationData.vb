@@ -629,7 +629,9 @@ Partial Public Class C300
             End If
         End If
 
-        'Load the messages
+        'Load the messages. sMessage is emptied first so a repeated load does not append the same
+        ' lines again.
+        sMessage = ""
         For x = 0 To 9
             ' With format "d1", x from 0 to 9 gives the commands F0 to F9.
             CommandText = "F" & x.ToString("d1")
@@ -639,9 +641,8 @@ Partial Public Class C300
             SendandReadNew()
             If Mid(sLastString, 1, 3) = ResponsePrefix Then
                 ' Characters 4 onward are the text after the three-character prefix, up to 50
-                ' characters. Lines are appended to sMessage, and nothing in this method clears it
-                ' first.
-                sMessage = sMessage & Mid(sLastString, 4, 50) & vbNewLine
+                ' characters, without the reply's stop byte: a 0x00 would end the box's text there.
+                sMessage = sMessage & Mid(sLastString, 4, 50).TrimEnd(Chr(0), Chr(&H14)) & vbNewLine
                 ' The phrase is exactly 20 characters, so any text after it is ignored. The loop
                 ' stops after this line has been appended, so it is the last message shown.
                 If Mid(sLastString, 4, 20) = "No problems reported" Then Exit For

@@ -349,20 +349,19 @@ Partial Public Class M200
         Dim tempByte As Byte
         Dim tempString As String
         ' Reads up to ten fault lines, F0 to F9, each as a single digit, and stops at the first
-        ' one that reports no problems.
+        ' one that reports no problems. sMessage is emptied first so a repeated load does not
+        ' append the same lines again.
+        sMessage = ""
         For tempByte = 0 To 9
             CommandText = "F" + tempByte.ToString("d1")
             tempString = "F" + tempByte.ToString("d1") + "="
             SendandReadNew()
-            If QuitCounter = 0 Then
-                ' A line is kept only when the reply echoes the requested index, e.g. "F3=" for
-                ' F3, so a reply belonging to another index is not added to the list.
-                If Mid(sLastString, 1, 3) = tempString Then
-                    ' sMessage is appended to, not reset here, so earlier text stays unless it is
-                    ' cleared before this method runs.
-                    sMessage = sMessage + Mid(sLastString, 4, 50) + vbNewLine
-                    If Mid(sLastString, 4, 20) = "No problems reported" Then Exit For
-                End If
+            ' A line is kept only when the reply echoes the requested index, e.g. "F3=" for
+            ' F3, so a reply belonging to another index is not added to the list.
+            If Mid(sLastString, 1, 3) = tempString Then
+                ' The reply's stop byte is dropped: a 0x00 would end the box's text there.
+                sMessage = sMessage + Mid(sLastString, 4, 50).TrimEnd(Chr(0), Chr(&H14)) + vbNewLine
+                If Mid(sLastString, 4, 20) = "No problems reported" Then Exit For
             End If
         Next tempByte
 
